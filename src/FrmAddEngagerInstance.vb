@@ -1,0 +1,61 @@
+''' <summary>
+''' Prompts for an account name and accepts it only if every character is allowed and
+''' Core.AccountValidator.A reports no match. M records whether OK succeeded, and the Closed handler
+''' turns it into AccountName, so callers should read that field only after the dialog closes.
+''' </summary>
+Public Class FrmAddEngagerInstance
+    Dim M As Integer
+    Public AccountName As String
+
+    Public Sub New()
+        ' This call is required by the designer.
+        InitializeComponent()
+    End Sub
+    Private Sub FrmAddEngagerInstance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        M = 0
+        NameTextBox.Text = "New Account Name"
+    End Sub
+    ''' <summary>
+    ''' Lowercase letters and spaces fail, so the preset text is rejected, while an empty name
+    ''' passes because the loop never runs.
+    ''' </summary>
+    Public Function IsValidName(ByVal Name As String) As Boolean
+        Dim Chars = "()*&^%$#@!{}[]:;<>,.?|/1234567890QWERTYUIOPASDFGHJKLZXCVBNM"
+        Dim Test As Boolean = True
+        For Each V As Char In Name
+            If Not Chars.Contains(V) Then
+                Test = False
+            End If
+        Next
+        Return Test
+    End Function
+    Private Sub CancelButton_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
+        M = 0
+        Me.Close()
+    End Sub
+    Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
+        If IsValidName(NameTextBox.Text) = False Then
+            MsgBox("Invalid AccountName", vbCritical, Application.ProductName)
+            NameTextBox.SelectAll()
+            NameTextBox.Focus()
+            Exit Sub
+        ElseIf Core.AccountValidator.A(NameTextBox.Text) = True Then
+            MsgBox("Account already exists", vbCritical, Application.ProductName)
+            NameTextBox.SelectAll()
+            NameTextBox.Focus()
+            Exit Sub
+        Else
+            M = 1
+            Me.Close()
+        End If
+    End Sub
+    Private Sub FrmAddEngagerInstance_Closed(sender As Object, e As EventArgs) Handles Me.Closed
+        ' Any close without a successful OK, including the title-bar button, yields the default
+        ' name.
+        If M = 0 Then
+            AccountName = "New Account Name"
+        Else
+            AccountName = NameTextBox.Text
+        End If
+    End Sub
+End Class

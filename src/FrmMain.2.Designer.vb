@@ -1,0 +1,50 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents chButtonType2 As ColumnHeader
+    Friend WithEvents chButtonTitle2 As ColumnHeader
+    Friend WithEvents chButtonType3 As ColumnHeader
+    Friend WithEvents chButtonTitle3 As ColumnHeader
+    Friend WithEvents chButtonValue3 As ColumnHeader
+    Friend WithEvents WebView21 As Microsoft.Web.WebView2.WinForms.WebView2
+    Friend WithEvents Timer1 As Timer
+    Friend WithEvents lblConnectionStatus As Label
+    Friend WithEvents lblDateRemaning As Label
+    Friend WithEvents Panel14 As Panel
+    Friend WithEvents tbTitle1 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents tbPayload1 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents tbTitle2 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents tbTitle3 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents tbPayload2 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents tbPayload3 As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents cb1 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents cb2 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents cb3 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents toggleAutoReply As MetroFramework.Controls.MetroToggle
+    Friend WithEvents menuCustomerSupport As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem32 As ToolStripMenuItem
+    Friend WithEvents XyzgmailcomToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents menuVisitStore As ToolStripMenuItem
+    Friend WithEvents menuDemoVideo As ToolStripMenuItem
+    Friend WithEvents menuWhatsNew As ToolStripMenuItem
+    Friend WithEvents chVar6 As ColumnHeader
+    Friend WithEvents chVar7 As ColumnHeader
+    Friend WithEvents chVar8 As ColumnHeader
+    Friend WithEvents chVar9 As ColumnHeader
+    Friend WithEvents chVar10 As ColumnHeader
+    Friend WithEvents cmVariable6 As ToolStripMenuItem
+    Friend WithEvents cmVariable7 As ToolStripMenuItem
+    Friend WithEvents cmVariable8 As ToolStripMenuItem
+    Friend WithEvents cmVariable9 As ToolStripMenuItem
+    Friend WithEvents cmVariable10 As ToolStripMenuItem
+    Friend WithEvents cmInsertVariable6 As ToolStripMenuItem
+    Friend WithEvents cmInsertVariable7 As ToolStripMenuItem
+    Friend WithEvents cmInsertVariable8 As ToolStripMenuItem
+    Friend WithEvents cmInsertVariable9 As ToolStripMenuItem
+    Friend WithEvents cmInsertVariable10 As ToolStripMenuItem
+    Friend WithEvents toggleDarkMode As MetroFramework.Controls.MetroToggle
+    Friend WithEvents lblDarkMode As Label
+    Friend WithEvents chButtonValue2 As ColumnHeader
+    Friend WithEvents tabMessage1 As TabPage
+    Friend WithEvents txtMsg As TextBox
+End Class

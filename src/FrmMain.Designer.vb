@@ -1,0 +1,51 @@
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cmClearAttachmentList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmInsertCountryCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmExportContacts As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem28 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmClearList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuReceivedMsg As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cmExportReceivedMessages As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem29 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmClearReceivedMessage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuGroupGrabber As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmPDF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents menuCreateNewProfile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmAudios As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents menuResetApplication As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BtnMinimize As PictureBox
+    Friend WithEvents BtnMax As PictureBox
+    Friend WithEvents BtnTopClose As PictureBox
+    Friend WithEvents TableLayoutPanel2 As TableLayoutPanel
+    Friend WithEvents Panel20 As Panel
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents Panel21 As Panel
+    Friend WithEvents TableLayoutPanel3 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel4 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel5 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel6 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel7 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel8 As TableLayoutPanel
+    Friend WithEvents TableLayoutPanel9 As TableLayoutPanel
+    Friend WithEvents Panel22 As Panel
+    Friend WithEvents TableLayoutPanel10 As TableLayoutPanel
+    Friend WithEvents GroupBox1 As GroupBox
+    Friend WithEvents cbAddButton As CheckBox
+    Friend WithEvents btnScheduleSend As Button
+    Friend WithEvents btnSendNow As Button
+    Friend WithEvents btnImport As Button
+    Friend WithEvents btnSaveCampaign As Button
+    Friend WithEvents btnEmoji As LinkLabel
+    Friend WithEvents btnReset As Button
+    Friend WithEvents btnSave As Button
+    Friend WithEvents chSetButtons As ColumnHeader
+    Friend WithEvents chButtonType1 As ColumnHeader
+    Friend WithEvents chButtonTitle1 As ColumnHeader
+    Friend WithEvents chButtonValue1 As ColumnHeader
+End Class
