@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Prompts for an account name and accepts it only if every character is allowed and
-''' Core.AccountValidator.A reports no match. M records whether OK succeeded, and the Closed handler
+''' Core.AccountRegistry.AccountExists reports no match. M records whether OK succeeded, and the Closed handler
 ''' turns it into AccountName, so callers should read that field only after the dialog closes.
 ''' </summary>
 Public Class FrmAddEngagerInstance
@@ -39,7 +39,7 @@ Public Class FrmAddEngagerInstance
             NameTextBox.SelectAll()
             NameTextBox.Focus()
             Exit Sub
-        ElseIf Core.AccountValidator.A(NameTextBox.Text) = True Then
+        ElseIf Core.AccountRegistry.AccountExists(NameTextBox.Text) = True Then
             MsgBox("Account already exists", vbCritical, Application.ProductName)
             NameTextBox.SelectAll()
             NameTextBox.Focus()

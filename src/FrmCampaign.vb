@@ -1,11 +1,11 @@
 Imports System.IO
 Imports Core
 ''' <summary>
-''' Shows the saved campaigns held in ContactsForm.CampaignList and lets the user view, edit,
+''' Shows the saved campaigns held in FrmMain.CampaignList and lets the user view, edit,
 ''' delete, rename, import or export each campaign's contacts. A click on a campaign name loads that
 ''' campaign's CampaignData into importResults, and FetchData renders it into listNumbers as
 ''' twelve-column rows. The edit buttons change only those rows until Save writes them back into the
-''' campaign and calls ContactsForm.saveCampaign. The import buttons replace ContactsForm's own list
+''' campaign and calls FrmMain.saveCampaign. The import buttons replace FrmMain's own list
 ''' with clones of these rows and close the window. Grid row indexes are used directly as
 ''' CampaignList indexes, so the grid must always be filled in list order by LoadData.
 ''' </summary>
@@ -59,7 +59,7 @@ Public Class FrmCampaign
     Function LoadData()
         ' Adds one grid row per campaign in list order, so grid row N names CampaignList(N).
         ' Delete and Save depend on that match.
-        For Each camp As ClsCampaign In My.Forms.ContactsForm.CampaignList
+        For Each camp As ClsCampaign In My.Forms.FrmMain.CampaignList
             Me.gvCampaign.Rows.Add(camp.CampaignName)
         Next
     End Function
@@ -67,11 +67,11 @@ Public Class FrmCampaign
         Try
             ' The main list is emptied first, so Import All replaces its contents rather than
             ' adding to them.
-            My.Forms.ContactsForm.listNumbers.Items.Clear()
+            My.Forms.FrmMain.listNumbers.Items.Clear()
             For Each lvi As ListViewItem In Me.listNumbers.Items
                 ' Clones are added because a ListViewItem can belong to only one ListView. Adding
                 ' the original item, still owned here, would throw.
-                My.Forms.ContactsForm.listNumbers.Items.Add(lvi.Clone)
+                My.Forms.FrmMain.listNumbers.Items.Add(lvi.Clone)
             Next
             Me.Close()
         Catch ex As Exception
@@ -90,7 +90,7 @@ Public Class FrmCampaign
                 If Me.gvCampaign.CurrentCell.ColumnIndex = 0 Then
                     ' Any unsaved edits in listNumbers are discarded. The view is cleared and
                     ' redrawn from the chosen campaign.
-                    importResults = My.Forms.ContactsForm.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
+                    importResults = My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
                     Me.listNumbers.Items.Clear()
                     FetchData()
                 ElseIf Me.gvCampaign.CurrentCell.ColumnIndex = 1 Then
@@ -98,8 +98,8 @@ Public Class FrmCampaign
                         ' The campaign is removed and saved only on Yes. On either answer the grid
                         ' is rebuilt from CampaignList so row indexes match again, and the contact
                         ' view is emptied.
-                        My.Forms.ContactsForm.CampaignList.RemoveAt(Me.gvCampaign.CurrentCell.RowIndex)
-                        My.Forms.ContactsForm.saveCampaign()
+                        My.Forms.FrmMain.CampaignList.RemoveAt(Me.gvCampaign.CurrentCell.RowIndex)
+                        My.Forms.FrmMain.saveCampaign()
                     End If
                     Me.gvCampaign.Rows.Clear()
                     LoadData()
@@ -149,7 +149,7 @@ Public Class FrmCampaign
                 ' The target campaign is the one under the grid's current cell. With no current
                 ' cell this throws, the empty Catch ends the click, and nothing is saved, although
                 ' importResults is already cleared.
-                Dim all_Contacts = My.Forms.ContactsForm.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
+                Dim all_Contacts = My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
                 Dim newWAC As New WhatsAppContact
                 newWAC.WhatsAppID = lvt.Tag
                 ' SubItems(0) is the item's own text, which is the name.
@@ -171,10 +171,10 @@ Public Class FrmCampaign
                 ' list is then persisted once, after the loop.
                 all_Contacts.Add(newWAC)
             Next
-            My.Forms.ContactsForm.saveCampaign()
+            My.Forms.FrmMain.saveCampaign()
             Me.listNumbers.Items.Clear()
             FetchData()
-            MessageBox.Show(Localization.TranslateText("Saved to") + " " + My.Forms.ContactsForm.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignName)
+            MessageBox.Show(Localization.TranslateText("Saved to") + " " + My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignName)
         Catch ex As Exception
         End Try
     End Sub
@@ -235,14 +235,14 @@ Public Class FrmCampaign
     Private Sub btnImportSelected_Click(sender As Object, e As EventArgs) Handles btnImportSelected.Click
         Try
             ' The main list is cleared even when nothing is checked. In that case the window stays
-            ' open and ContactsForm is left empty.
-            My.Forms.ContactsForm.listNumbers.Items.Clear()
+            ' open and FrmMain is left empty.
+            My.Forms.FrmMain.listNumbers.Items.Clear()
             If Me.listNumbers.CheckedItems.Count > 0 Then
                 For Each lvt As ListViewItem In Me.listNumbers.Items
                     If lvt.Checked = True Then
                         ' Checked rows are cloned for the same single-owner reason as in Import
                         ' All.
-                        My.Forms.ContactsForm.listNumbers.Items.Add(lvt.Clone())
+                        My.Forms.FrmMain.listNumbers.Items.Add(lvt.Clone())
                     End If
                 Next
                 Me.Close()

@@ -8,24 +8,24 @@ Partial Class FrmMain
     Friend WithEvents chButtonValue3 As ColumnHeader
     Friend WithEvents WebView21 As Microsoft.Web.WebView2.WinForms.WebView2
     Friend WithEvents Timer1 As Timer
-    Friend WithEvents lblConnectionStatus As Label
-    Friend WithEvents lblDateRemaning As Label
+    Friend WithEvents ConnectionStatusLabel As Label
+    Friend WithEvents DateRemainingLabel As Label
     Friend WithEvents Panel14 As Panel
-    Friend WithEvents tbTitle1 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents tbPayload1 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents tbTitle2 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents tbTitle3 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents tbPayload2 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents tbPayload3 As MetroFramework.Controls.MetroTextBox
-    Friend WithEvents cb1 As MetroFramework.Controls.MetroComboBox
-    Friend WithEvents cb2 As MetroFramework.Controls.MetroComboBox
-    Friend WithEvents cb3 As MetroFramework.Controls.MetroComboBox
-    Friend WithEvents toggleAutoReply As MetroFramework.Controls.MetroToggle
-    Friend WithEvents menuCustomerSupport As ToolStripMenuItem
-    Friend WithEvents ToolStripMenuItem32 As ToolStripMenuItem
-    Friend WithEvents XyzgmailcomToolStripMenuItem As ToolStripMenuItem
-    Friend WithEvents menuVisitStore As ToolStripMenuItem
-    Friend WithEvents menuDemoVideo As ToolStripMenuItem
+    Friend WithEvents Title1TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Payload1TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Title2TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Title3TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Payload2TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Payload3TextBox As MetroFramework.Controls.MetroTextBox
+    Friend WithEvents Combo1 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents Combo2 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents Combo3 As MetroFramework.Controls.MetroComboBox
+    Friend WithEvents AutoReplyToggle As MetroFramework.Controls.MetroToggle
+    Friend WithEvents CustomerSupportMenuItem As ToolStripMenuItem
+    Friend WithEvents MenuItem32 As ToolStripMenuItem
+    Friend WithEvents EmailMenuItem As ToolStripMenuItem
+    Friend WithEvents VisitStoreMenuItem As ToolStripMenuItem
+    Friend WithEvents DemoVideoMenuItem As ToolStripMenuItem
     Friend WithEvents menuWhatsNew As ToolStripMenuItem
     Friend WithEvents chVar6 As ColumnHeader
     Friend WithEvents chVar7 As ColumnHeader
@@ -42,9 +42,18 @@ Partial Class FrmMain
     Friend WithEvents cmInsertVariable8 As ToolStripMenuItem
     Friend WithEvents cmInsertVariable9 As ToolStripMenuItem
     Friend WithEvents cmInsertVariable10 As ToolStripMenuItem
-    Friend WithEvents toggleDarkMode As MetroFramework.Controls.MetroToggle
+    Friend WithEvents DarkModeToggle As MetroFramework.Controls.MetroToggle
     Friend WithEvents lblDarkMode As Label
     Friend WithEvents chButtonValue2 As ColumnHeader
     Friend WithEvents tabMessage1 As TabPage
-    Friend WithEvents txtMsg As TextBox
+    Friend WithEvents MessageTextBox As TextBox
+    ''' <summary>
+    ''' The panel that holds the window's content below the title bar and the menu; FrmSetCaption
+    ''' shows it again when it closes.
+    ''' </summary>
+    Friend WithEvents MainPanel As Panel
+    ''' <summary>
+    ''' The emoji menu behind btnEmoji, shown at the mouse by ShowAtMousePosition.
+    ''' </summary>
+    Friend WithEvents CntxtMsg As ContextMenuStrip
 End Class

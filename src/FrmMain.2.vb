@@ -54,18 +54,18 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub UpdateButtonVisibility(sender As Object, e As System.ComponentModel.CancelEventArgs)
         If ListNumbers.SelectedItems.Count > 0 Then
-            BTNrowdown.Visible = True
-            cmdmoveup.Visible = True
+            ToolStripMenuItem11.Visible = True
+            cmDeleteNumber.Visible = True
         Else
-            BTNrowdown.Visible = False
-            cmdmoveup.Visible = False
+            ToolStripMenuItem11.Visible = False
+            cmDeleteNumber.Visible = False
         End If
         If ListNumbers.Items.Count > 0 Then
-            CmdDeleteAllList.Visible = True
-            ButtonExporttoExcel.Visible = True
+            cmClearList.Visible = True
+            cmExportContacts.Visible = True
         Else
-            CmdDeleteAllList.Visible = False
-            ButtonExporttoExcel.Visible = False
+            cmClearList.Visible = False
+            cmExportContacts.Visible = False
         End If
 
         Call Statistics()
@@ -246,7 +246,7 @@ Partial Public Class FrmMain
         ' missing file sets it to GetString55.
         If Not File.Exists(Core.AppState.ServerPath) Then Core.AppState.ServerHost = StringTable.GetString55() Else Core.AppState.ServerHost = Core.AppState.RemoveNoiseTokens(File.ReadAllText(Core.AppState.ServerPath))
 
-        If Not WA.IsWAPILoggedIn() = True Then
+        If Not Core.AppServices.Forms.GetWhatsAppAPI().IsWAPILoggedIn() = True Then
             MsgBox(Core.Localization.TranslateText(StringTable.GetString1477()), MsgBoxStyle.Critical, Application.ProductName)
             Exit Sub
         End If
@@ -453,25 +453,25 @@ Partial Public Class FrmMain
     ''' other, or it stays in the wrong state.
     ''' </summary>
     Private Sub DisableControls()
-        BtnNewCampaignB.Enabled = False
-        BtnLoadCampaignB.Enabled = False
-        CmdAddCsv.Enabled = False
-        BtnClearNumbers.Enabled = False
-        BtnRemoveNumber.Enabled = False
+        btnSaveCampaign.Enabled = False
+        btnCampaigns.Enabled = False
+        btnImport.Enabled = False
+        cmClearList.Enabled = False
+        cmDeleteNumber.Enabled = False
         MessageTextBox.Enabled = False
-        BtnExportNumbers.Enabled = False
-        BtnCblimageattach.Enabled = False
+        cmExportContacts.Enabled = False
+        BtnImgBrowse.Enabled = False
     End Sub
 
     Private Sub EnableControls()
-        BtnExportNumbers.Enabled = True
-        BtnNewCampaignB.Enabled = True
-        BtnLoadCampaignB.Enabled = True
-        CmdAddCsv.Enabled = True
-        BtnClearNumbers.Enabled = True
-        BtnRemoveNumber.Enabled = True
+        cmExportContacts.Enabled = True
+        btnSaveCampaign.Enabled = True
+        btnCampaigns.Enabled = True
+        btnImport.Enabled = True
+        cmClearList.Enabled = True
+        cmDeleteNumber.Enabled = True
         MessageTextBox.Enabled = True
-        BtnCblimageattach.Enabled = True
+        BtnImgBrowse.Enabled = True
     End Sub
 
     ''' <summary>

@@ -195,7 +195,7 @@ Partial Public Class FrmMain
             Console.WriteLine(StringTable.GetString1505() & My.Computer.Info.TotalPhysicalMemory)
         End If
 
-        lblcredit.Text = My.Application.Info.AssemblyName & StringTable.GetString1506() & My.Application.Info.Version.ToString()
+        HeadarPanel.Text = My.Application.Info.AssemblyName & StringTable.GetString1506() & My.Application.Info.Version.ToString()
 
         ' Accounts and the first-run record are prepared before the rest of the setup reads state.
         AccountRegistry.LoadAccounts()

@@ -85,7 +85,7 @@ Partial Public Class FrmMain
     Private Sub ShowPrimaryDialog(sender As Object, e As EventArgs)
         ' Shown modally through the form's default instance, so this window waits until the dialog
         ' closes.
-        FrmMsgTemplate.ShowDialog()
+        FrmMessageTemplate.ShowDialog()
     End Sub
 
     Private Sub ShowHostedControl(sender As Object, e As EventArgs)
@@ -106,8 +106,8 @@ Partial Public Class FrmMain
 
     Private Sub ShowPopupMenuAtMouse(sender As Object, e As MouseEventArgs)
         ' e.Location is relative to the control that raised the mouse event, and the menu is
-        ' placed at that point relative to LstStatistics.
-        LstContextMenu.Show(LstStatistics, e.Location)
+        ' placed at that point relative to ListNumbers.
+        MnStrpImports.Show(ListNumbers, e.Location)
     End Sub
 
     Private Sub LoadTextFileIntoEditor(sender As Object, e As EventArgs)
@@ -360,7 +360,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ShowPopupMenuAtMouseAlt(sender As Object, e As MouseEventArgs)
-        LstChatsMenuStrip.Show(LstReceivedMessages, e.Location)
+        ExportReceivedContextMenuStrip.Show(LstChats, e.Location)
     End Sub
 
     ''' <summary>

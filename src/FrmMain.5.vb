@@ -138,10 +138,10 @@ Partial Public Class FrmMain
     End Function
     Private Sub EditAutoReplyRule(sender As Object, e As EventArgs)
         ' Only the first selected row is edited, even when several are selected.
-        If lv_AutoReplyRules.SelectedItems.Count > 0 Then
+        If LstRules.SelectedItems.Count > 0 Then
             ' A row whose text equals frmdefault.line("131") is never opened for editing. The same
             ' guard appears in DeleteAutoReplyRule.
-            If lv_AutoReplyRules.SelectedItems(0).Text = frmdefault.line("131") Then Exit Sub
+            If LstRules.SelectedItems(0).Text = frmdefault.line("131") Then Exit Sub
             Dim frm As New FrmRules
             ' The dialog's fields are reset and its status list is emptied before Rule is
             ' assigned. Any filling that the Rule setter does therefore happens on a blank form.
@@ -153,17 +153,17 @@ Partial Public Class FrmMain
 
             frm.chkAllMsg.Checked = False
 
-            frm.Rule = CType(lv_AutoReplyRules.SelectedItems(0).Tag, ClsRuleModel)
+            frm.Rule = CType(LstRules.SelectedItems(0).Tag, ClsRuleModel)
 
             If frm.ShowDialog = DialogResult.OK Then
                 Dim Li As New ListViewItem
                 ' The row text, Tag and both sub-items are rebuilt from the rule the dialog
                 ' returns. Column 1 is Operand, then frmdefault.line("34"), then RuleKeyword, then
                 ' frmdefault.line("50").
-                lv_AutoReplyRules.SelectedItems(0).Text = frm.Rule.RuleName
-                lv_AutoReplyRules.SelectedItems(0).Tag = frm.Rule
-                lv_AutoReplyRules.SelectedItems(0).SubItems(1).Text = frm.Rule.Operand & frmdefault.line("34") & frm.Rule.RuleKeyword & frmdefault.line("50")
-                lv_AutoReplyRules.SelectedItems(0).SubItems(2).Text = frm.Rule.RuleStatus
+                LstRules.SelectedItems(0).Text = frm.Rule.RuleName
+                LstRules.SelectedItems(0).Tag = frm.Rule
+                LstRules.SelectedItems(0).SubItems(1).Text = frm.Rule.Operand & frmdefault.line("34") & frm.Rule.RuleKeyword & frmdefault.line("50")
+                LstRules.SelectedItems(0).SubItems(2).Text = frm.Rule.RuleStatus
                 SaveAutoReplyRules()
             End If
             ' A form shown with ShowDialog is only hidden when it closes, so it is disposed
@@ -174,12 +174,12 @@ Partial Public Class FrmMain
 #Disable Warning IDE1006 ' Naming Styles
     Private Sub DeleteAutoReplyRule(sender As Object, e As EventArgs)
 #Enable Warning IDE1006 ' Naming Styles
-        If lv_AutoReplyRules.SelectedItems.Count > 0 Then
-            If lv_AutoReplyRules.SelectedItems(0).Text = frmdefault.line("131") Then Exit Sub
+        If LstRules.SelectedItems.Count > 0 Then
+            If LstRules.SelectedItems(0).Text = frmdefault.line("131") Then Exit Sub
             ' The row is removed only after the user confirms. The list is then saved again, so
             ' the file drops the rule too.
             If MsgBox(Localization.TranslateText(frmdefault.line("249")), MsgBoxStyle.YesNo Or MsgBoxStyle.Question, Application.ProductName) = MsgBoxResult.Yes Then
-                lv_AutoReplyRules.SelectedItems(0).Remove()
+                LstRules.SelectedItems(0).Remove()
                 SaveAutoReplyRules()
             End If
         End If
@@ -204,7 +204,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ShowControlF(sender As Object, e As EventArgs)
-        Frm_CampaignList.Show()
+        FrmCampaign.Show()
     End Sub
 
     Private Sub ShowDialogV(sender As Object, e As EventArgs)
@@ -240,7 +240,7 @@ Partial Public Class FrmMain
     Private Sub DisableFeatureButton(sender As Object, e As EventArgs)
 #Enable Warning IDE1006 ' Naming Styles
         ' This turns off the multi-portal button for the rest of the session.
-        btnMultiportal.Enabled = False
+        menuAccounts.Enabled = False
 
         If ThemeColors.IsLoggingEnabled Then
         End If
@@ -286,9 +286,9 @@ Partial Public Class FrmMain
         ' case.
         If ListNumbers.Items.Count > 0 Then
 
-            sfdExportCsv.Filter = frmdefault.line("38")
+            SaveFileDialog1.Filter = frmdefault.line("38")
 
-            If sfdExportCsv.ShowDialog() = DialogResult.OK Then
+            If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
                 Dim aaf As String
 
@@ -304,7 +304,7 @@ Partial Public Class FrmMain
                 Next
 
                 ' Opening the writer by file name overwrites any existing file at that path.
-                Dim rdsw As New StreamWriter(sfdExportCsv.FileName)
+                Dim rdsw As New StreamWriter(SaveFileDialog1.FileName)
 
                 rdsw.Write(aaf)
 
@@ -357,7 +357,7 @@ Partial Public Class FrmMain
 
         ' e.Location is relative to the clicked control, which is why the menu is shown against
         ' sender rather than the form.
-        ReceivedMessageContextMenu.Show(CType(sender, Control), e.Location)
+        ContextMenuReceivedMsg.Show(CType(sender, Control), e.Location)
 
     End Sub
 
@@ -365,11 +365,11 @@ Partial Public Class FrmMain
 #Disable Warning IDE1006 ' Naming Styles
     Private Sub ExportMessagesToCsv(sender As Object, e As EventArgs)
 #Enable Warning IDE1006 ' Naming Styles
-        If lvReceived.Items.Count = 0 Then Exit Sub
+        If LstChats.Items.Count = 0 Then Exit Sub
 
         Dim contacts As New List(Of ReceivedMsg)
 
-        For Each item In lvReceived.Items
+        For Each item In LstChats.Items
             ' Each row must have three columns: the date at 0, the sender at 1 and the message at
             ' 2.
             contacts.Add(New ReceivedMsg With {.ReceivedDate = item.SubItems(0).Text, .Sender = item.SubItems(1).Text, .Message = item.SubItems(2).Text})
@@ -401,7 +401,7 @@ Partial Public Class FrmMain
 #Enable Warning IDE1006 ' Naming Styles
 
 
-        lvReceived.Items.Clear()
+        LstChats.Items.Clear()
     End Sub
 #End Region
 

@@ -171,7 +171,7 @@ Partial Public Class FrmMain
     Friend WithEvents btnSettings As System.Windows.Forms.Button
     Friend WithEvents Panel13 As System.Windows.Forms.Panel
     Friend WithEvents btnInsert As System.Windows.Forms.Button
-    Friend WithEvents ContextMenuStripParams As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ContextMenuInsert As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents cmInsertFullName As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cmInsertFirstName As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents cmInsertLastName As System.Windows.Forms.ToolStripMenuItem
@@ -192,7 +192,7 @@ Partial Public Class FrmMain
     ''' listAutoReply has only the chRuleName and chKeywords headers declared next to it. Subitems
     ''' beyond the columns a ListView actually holds are stored but not shown.
     ''' </summary>
-    Friend WithEvents listAutoReply As System.Windows.Forms.ListView
+    Friend WithEvents LstRules As System.Windows.Forms.ListView
     Friend WithEvents chRuleName As System.Windows.Forms.ColumnHeader
     Friend WithEvents chKeywords As System.Windows.Forms.ColumnHeader
     Friend WithEvents Panel12 As System.Windows.Forms.Panel
@@ -208,18 +208,18 @@ Partial Public Class FrmMain
     Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Panel17 As System.Windows.Forms.Panel
     Friend WithEvents Panel18 As System.Windows.Forms.Panel
-    Friend WithEvents lblGroupsCount As System.Windows.Forms.Label
+    Friend WithEvents LblCompletedMsgQty As System.Windows.Forms.Label
     Friend WithEvents lblGroups As System.Windows.Forms.Label
-    Friend WithEvents lblContactsCount As System.Windows.Forms.Label
+    Friend WithEvents LblPendingMsgQty As System.Windows.Forms.Label
     Friend WithEvents lblContacts As System.Windows.Forms.Label
-    Friend WithEvents lblTotalCount As System.Windows.Forms.Label
+    Friend WithEvents LblTotalRow As System.Windows.Forms.Label
     Friend WithEvents lblTotal As System.Windows.Forms.Label
     Friend WithEvents Panel15 As System.Windows.Forms.Panel
     ''' <summary>
     ''' The received-message list shows as many values per row as it has columns; with chDate,
     ''' chSenderNumber and chMessage, a row's Text plus two subitems fill it exactly.
     ''' </summary>
-    Friend WithEvents listReceivedMessages As System.Windows.Forms.ListView
+    Friend WithEvents LstChats As System.Windows.Forms.ListView
     Friend WithEvents chDate As System.Windows.Forms.ColumnHeader
     Friend WithEvents chSenderNumber As System.Windows.Forms.ColumnHeader
     Friend WithEvents chMessage As System.Windows.Forms.ColumnHeader

@@ -298,9 +298,9 @@ Public Class FrmSetCaption
         ' here changes.
         If fmessage.ShowDialog = Windows.Forms.DialogResult.OK Then
             TxtCaption.Text = fmessage.TxtMessage.Text
-            ' Setbutton is read from FrmTemplateManager.TemplateList at the grid's current row
+            ' Setbutton is read from FrmMain.TemplateList at the grid's current row
             ' index, so this needs a current cell and grid rows in the same order as that list.
-            AddButtonsCheck.Checked = FrmTemplateManager.TemplateList(fmessage.GridTemplates.CurrentCell.RowIndex).Setbutton
+            AddButtonsCheck.Checked = FrmMain.TemplateList(fmessage.GridTemplates.CurrentCell.RowIndex).Setbutton
             TitleBox1.Text = fmessage.TitleBox1.Text
             Payload1Box.Text = fmessage.Payload1Box.Text
             TitleBox2.Text = fmessage.TitleBox2.Text

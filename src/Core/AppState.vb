@@ -6,7 +6,6 @@ Imports MetroFramework
 Imports System.Collections.Generic
 Imports Newtonsoft.Json
 Imports System.Media
-Imports System.Net
 Imports System.Net.NetworkInformation
 Imports System.Management
 Imports App.Resources

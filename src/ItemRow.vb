@@ -1,0 +1,5 @@
+''' <summary>
+''' One row of a WhatsApp catalog section (WAcatalog.rows).
+''' </summary>
+Public Class ItemRow
+End Class
