@@ -15,6 +15,8 @@ Public Module Ui
 
     Private Sub EnsureStarted()
         If _marshal IsNot Nothing Then Return
+        ' The program's data files go to a folder of the test run's own.
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(Path.GetTempPath(), "lordania-tests-" & Process.GetCurrentProcess().Id))
         Dim ready As New ManualResetEvent(False)
         Dim uiThread As New Thread(Sub()
                                        _marshal = New Control()
@@ -86,7 +88,25 @@ Public Module Ui
         Unanswered.Clear()
     End Sub
 
+    ''' <summary>
+    ''' The main window, shown once as the licence window shows it; its load's message that no
+    ''' reseller data came from the licence server is answered.
+    ''' </summary>
+    Public ReadOnly Property Main As FrmMain
+        Get
+            Return Run(Function()
+                           Dim frm = LordaNia.My.MyProject.Forms.FrmMain
+                           If Not frm.Visible Then
+                               AnswerMessage(DialogResult.OK)
+                               frm.Show()
+                           End If
+                           Return frm
+                       End Function)
+        End Get
+    End Property
+
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
+        _seen.RemoveWhere(Function(f) Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not _seen.Contains(f) Then
                 _seen.Add(f)
