@@ -1,3 +1,5 @@
+Imports App.Resources
+
 Partial Public Class FrmMain
     Inherits Form
 
@@ -16,4 +18,16 @@ Partial Public Class FrmMain
         Dim remote As Version = Nothing
         Return Version.TryParse(published, remote) AndAlso remote > New Version(localversion)
     End Function
+
+    ''' <summary>
+    ''' Switches the open windows to the dark or the light theme and stores the choice where
+    ''' HandleFormLoad reads it.
+    ''' </summary>
+    Private Sub SwitchDarkMode(sender As Object, e As EventArgs) Handles DarkModeToggle.CheckedChanged
+        Core.ThemeColors.SetCustomThemeFlag(DarkModeToggle.Checked)
+        For Each frm As Form In Application.OpenForms
+            Core.ThemeColors.ApplyTheme(frm)
+        Next
+        SaveSetting(Core.ThemeColors.VersionLabel, StringTable.CachedString832(), StringTable.GetString1507(), DarkModeToggle.Checked.ToString())
+    End Sub
 End Class

@@ -75,6 +75,11 @@ Public Module Ui
                End Sub)
     End Sub
 
+    ''' <summary>Raises a control's mouse or click event, for controls with no PerformClick.</summary>
+    Public Sub Raise(target As Control, name As String, args As EventArgs)
+        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, {args})
+    End Sub
+
     ''' <summary>Every control inside the parent, at any depth.</summary>
     Public Function Descendants(parent As Control) As IEnumerable(Of Control)
         Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(Descendants(c)))
