@@ -339,17 +339,18 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Copies the selected chat row into a new details window. Subitem 1 is shown as the phone
-    ''' number, subitem 2 as the date, and Tag as the ID. A row with too few subitems throws, and
-    ''' the error is shown in a message box rather than propagated.
+    ''' Copies the selected chat row into a new details window: the row's date, sender (subitem 1)
+    ''' and message (subitem 2), the number from the chat id in Tag, and Tag as the ID. A row with
+    ''' too few subitems throws, and the error is shown in a message box rather than propagated.
     ''' </summary>
     Private Sub OpenReceivedMessageDetails(sender As Object, e As EventArgs)
         Try
             If LstChats.SelectedItems.Count > 0 AndAlso Not LstChats.SelectedItems(0).Text = "" Then
                 Dim objFrmRecevied As New FrmReceivedMessage
-                objFrmRecevied.LblContactName.Text = LstChats.SelectedItems(0).Text
-                objFrmRecevied.LblPhoneNumber.Text = LstChats.SelectedItems(0).SubItems.Item(1).Text
-                objFrmRecevied.LblDate.Text = LstChats.SelectedItems(0).SubItems.Item(2).Text
+                objFrmRecevied.LblContactName.Text = LstChats.SelectedItems(0).SubItems.Item(1).Text
+                objFrmRecevied.LblPhoneNumber.Text = Split(CStr(LstChats.SelectedItems(0).Tag), "@")(0)
+                objFrmRecevied.LblDate.Text = LstChats.SelectedItems(0).Text
+                objFrmRecevied.txtMessage.Text = LstChats.SelectedItems(0).SubItems.Item(2).Text
                 objFrmRecevied.WhatsAppID = CStr(LstChats.SelectedItems(0).Tag)
                 ' The window is shown modelessly, so several detail windows can be open at once.
                 objFrmRecevied.Show()

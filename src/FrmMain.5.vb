@@ -145,13 +145,13 @@ Partial Public Class FrmMain
             Dim frm As New FrmRules
             ' The dialog's fields are reset and its status list is emptied before Rule is
             ' assigned. Any filling that the Rule setter does therefore happens on a blank form.
-            frm.cbx_RuleName.Text = frmdefault.line("131")
-            frm.cbx_RuleOperand.Text = frmdefault.line("131")
-            frm.txtRuleKeyword.Text = frmdefault.line("131")
+            frm.RuleNameTxt.Text = frmdefault.line("131")
+            frm.OperandList.Text = frmdefault.line("131")
+            frm.KeywordListView.Text = frmdefault.line("131")
 
             frm.cbx_RuleStatus.Items.Clear()
 
-            frm.chkAllMsg.Checked = False
+            frm.checkboxListView.Checked = False
 
             frm.Rule = CType(LstRules.SelectedItems(0).Tag, ClsRuleModel)
 

@@ -66,9 +66,10 @@ Public Class FrmReceived
                 ' A row whose first cell equals this StringTable value opens no detail window.
                 If MessageList.SelectedItems(0).Text <> StringTable.GetString55() Then
                     Dim receivedMessageForm As New FrmReceivedMessage()
-                    receivedMessageForm.lblSender.Text = MessageList.SelectedItems(0).Text
-                    receivedMessageForm.txtMessage.Text = MessageList.SelectedItems(0).SubItems(1).Text
-                    receivedMessageForm.Label1.Text = MessageList.SelectedItems(0).SubItems(2).Text
+                    receivedMessageForm.LblContactName.Text = MessageList.SelectedItems(0).SubItems(1).Text
+                    receivedMessageForm.LblPhoneNumber.Text = Split(CStr(MessageList.SelectedItems(0).Tag), "@")(0)
+                    receivedMessageForm.txtMessage.Text = MessageList.SelectedItems(0).SubItems(2).Text
+                    receivedMessageForm.LblDate.Text = MessageList.SelectedItems(0).Text
                     ' The row's Tag is passed on unchanged.
                     receivedMessageForm.WhatsAppID = MessageList.SelectedItems(0).Tag
                     receivedMessageForm.Show()
