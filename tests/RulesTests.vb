@@ -103,6 +103,66 @@ Public Class RulesTests
         Assert.False(File.Exists(RulesFile))
     End Sub
 
+    ''' <summary>A logged-in stand-in account whose inbox holds the messages (chat id, sender, text).</summary>
+    Private Shared Function WriteInbox(ParamArray messages As String()()) As String
+        Dim dir = Path.Combine(Path.GetTempPath(), "wa-rules-" & Guid.NewGuid().ToString("N"))
+        Dim account = Directory.CreateDirectory(Path.Combine(dir, FrmBrowser.MainAccount)).FullName
+        File.WriteAllText(Path.Combine(account, "state.json"), "{""loggedIn"": true, ""me"": ""15550000001""}")
+        File.WriteAllLines(Path.Combine(account, "inbox.jsonl"), messages.Select(Function(m) "{""chatId"": """ & m(0) & """, ""sender"": """ & m(1) & """, ""text"": """ & m(2) & """}"))
+        Environment.SetEnvironmentVariable("WHATSAPP_STANDIN_DIR", dir)
+        Return account
+    End Function
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub ReceivedMessagesAreListedAndAnsweredWhenAutoReplyIsOn(autoReply As Boolean)
+        Ui.Reset()
+        Dim main = Ui.Main
+        Dim received = Ui.Run(Function() LordaNia.My.MyProject.Forms.FrmReceived)
+        Ui.Run(Sub()
+                   main.AutoReplyToggle.Checked = autoReply
+                   main.LstRules.Items.Add(New ListViewItem("Prices") With {.Tag = New ClsRuleModel With {.RuleName = "Prices", .Operand = "Contains", .RuleKeyword = "price", .RuleStatus = "Enabled", .Reply = "Our prices"}})
+                   main.LstRules.Items.Add(New ListViewItem("All") With {.Tag = New ClsRuleModel With {.RuleName = "All", .AllMessages = True, .RuleStatus = "Enabled", .Reply = "Thanks"}})
+               End Sub)
+        Dim account = WriteInbox({"15550000002@c.us", "Ann", "What is the price?"}, {"15550000003@c.us", "Bob", "hello"}, {"15550000002@c.us", "Ann", "PRICE list"})
+        Ui.Settle(5000)
+        Ui.Run(Sub()
+                   Assert.Equal({"Ann|What is the price?|15550000002@c.us", "Bob|hello|15550000003@c.us", "Ann|PRICE list|15550000002@c.us"},
+                                main.LstChats.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(1).Text & "|" & r.SubItems(2).Text & "|" & CStr(r.Tag)))
+                   Assert.Equal(3, received.MessageList.Items.Count)
+                   Assert.Equal(If(autoReply, App.Resources.StringTable.EnabledValue(), ""), GetSetting(main.ProductName, App.Resources.StringTable.GetString1519(), App.Resources.StringTable.StartText()))
+                   main.LstRules.Items.Clear()
+                   main.AutoReplyToggle.Checked = False
+               End Sub)
+        Dim outbox = Path.Combine(account, "outbox.jsonl")
+        Dim sent = If(File.Exists(outbox), File.ReadAllLines(outbox).Select(Function(l) Newtonsoft.Json.Linq.JObject.Parse(l)).Select(Function(o) o.Value(Of String)("chatId") & "|" & o.Value(Of String)("text")).ToArray(), {})
+        Assert.Equal(If(autoReply, {"15550000002@c.us|Our prices", "15550000003@c.us|Thanks", "15550000002@c.us|Our prices"}, {}), sent)
+        Ui.Run(Sub() received.ClearMenuItem.PerformClick())
+        Ui.Run(Sub() main.cmClearReceivedMessageList.PerformClick())
+        Assert.Equal(0, Ui.Run(Function() main.LstChats.Items.Count + received.MessageList.Items.Count))
+    End Sub
+
+    <Theory>
+    <InlineData(True)>
+    <InlineData(False)>
+    Public Sub DoubleClickShowsTheMessage(inReceivedWindow As Boolean)
+        Ui.Reset()
+        Dim main = Ui.Main
+        Dim shown = Ui.Run(Function()
+                               If inReceivedWindow Then main.menuReceivedMessage.PerformClick()
+                               Dim list = If(inReceivedWindow, LordaNia.My.MyProject.Forms.FrmReceived.MessageList, main.LstChats)
+                               list.Items.Add(New ListViewItem({"01/05/2024 10:00", "Ann", "Hi there"}) With {.Tag = "15550000002@c.us"})
+                               DoubleClick(list, 0)
+                               list.Items.Clear()
+                               Dim details = Application.OpenForms.OfType(Of FrmReceivedMessage).Single()
+                               details.Close()
+                               LordaNia.My.MyProject.Forms.FrmReceived.Close()
+                               Return {details.LblContactName.Text, details.LblPhoneNumber.Text, details.LblDate.Text, details.txtMessage.Text, details.WhatsAppID}
+                           End Function)
+        Assert.Equal({"Ann", "15550000002", "01/05/2024 10:00", "Hi there", "15550000002@c.us"}, shown)
+    End Sub
+
     <Theory>
     <InlineData("Contains", "price", "What is the PRICE?", True)>
     <InlineData("Contains", "price", "hello", False)>
