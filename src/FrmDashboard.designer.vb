@@ -129,7 +129,7 @@ Partial Class FrmDashboard
         Me.ClearButton.Name = "Button1"
         Me.ClearButton.Size = New System.Drawing.Size(110, 28)
         Me.ClearButton.TabIndex = 8
-        Me.ClearButton.Text = "START ENGAGER"
+        Me.ClearButton.Text = "CLEAR"
         Me.ClearButton.UseVisualStyleBackColor = False
         '
         'StopButton
@@ -158,7 +158,7 @@ Partial Class FrmDashboard
         Me.StartButton.Name = "Button4"
         Me.StartButton.Size = New System.Drawing.Size(110, 28)
         Me.StartButton.TabIndex = 6
-        Me.StartButton.Text = "STOP"
+        Me.StartButton.Text = "START ENGAGER"
         Me.StartButton.UseVisualStyleBackColor = False
         '
         'MaxDelayUpDown

@@ -10,7 +10,7 @@ Public Class FrmDashboard
 
     Private Sub StopButton_Click(sender As Object, e As EventArgs) Handles StopButton.Click
         StartButton.Enabled = True
-        StopButton.Enabled = True
+        StopButton.Enabled = False
         RefreshTimer.Enabled = False
     End Sub
 
