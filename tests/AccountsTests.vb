@@ -69,6 +69,11 @@ Public Class AccountsTests
     Public Sub DashboardStartRefreshesOneRowAnAccountStopAndClear()
         Ui.Reset()
         Dim main = Ui.Main
+        ' The stand-in's data: DASH1 logged in as 15550000011, DASH2 with no state (logged out).
+        Dim dir = Path.Combine(Path.GetTempPath(), "wa-standin-" & Guid.NewGuid().ToString("N"))
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(dir, "DASH1")).FullName, "state.json"), "{""loggedIn"": true, ""me"": ""15550000011""}")
+        Directory.CreateDirectory(Path.Combine(dir, "DASH2"))
+        Environment.SetEnvironmentVariable("WHATSAPP_STANDIN_DIR", dir)
         Try
             Ui.Run(Sub()
                        For Each name In {"DASH1", "DASH2"}
@@ -86,7 +91,7 @@ Public Class AccountsTests
                        Assert.True(dash.RefreshTimer.Enabled)
                        Dim rows = dash.AccountsListView.Items.Cast(Of ListViewItem).Where(Function(r) r.Text.StartsWith("DASH")).ToList()
                        Assert.Equal({"DASH1", "DASH2"}, rows.Select(Function(r) r.Text))
-                       Assert.Equal({"", "False"}, {rows(0).SubItems(1).Text, rows(0).SubItems(2).Text})
+                       Assert.Equal({"15550000011", "True", "", "False"}, {rows(0).SubItems(1).Text, rows(0).SubItems(2).Text, rows(1).SubItems(1).Text, rows(1).SubItems(2).Text})
                        dash.StopButton.PerformClick()
                        Assert.False(dash.RefreshTimer.Enabled)
                        dash.ClearButton.PerformClick()
