@@ -2636,7 +2636,7 @@ Partial Class FrmMain
         AddHandler Me.cmSetCaption.Click, AddressOf EditSelectedContact
         AddHandler Me.listAttachment.DoubleClick, AddressOf EditSelectedContact
         AddHandler Me.cmDeleteFile.Click, AddressOf RemoveSelectedItem
-        AddHandler Me.cmOpenFile.Click, AddressOf LaunchSelectedItemFile
+        AddHandler Me.cmOpenFile.Click, AddressOf InvokeProcessOnSelected
         AddHandler Me.cmClearAttachmentList.Click, AddressOf ClearAttachmentsConfirmed
         '
         'Auto-reply rules

@@ -137,15 +137,16 @@ Public Class FrmSetCaption
         If validateButton() Then
             Caption = TxtCaption.Text
             dlgResult = System.Windows.Forms.DialogResult.OK
-            ' Hide keeps the instance and its fields alive for the caller; a failed validation
+            ' Ending the dialog by DialogResult (Hide leaves the main window disabled under Mono) keeps
+            ' the instance and its fields alive for the caller; a failed validation
             ' leaves the form open with Caption unchanged.
-            Me.Hide()
+            Me.DialogResult = dlgResult
         End If
     End Sub
 
     Private Sub btnCancel_Click(sender As Object, e As EventArgs) Handles BtnCancel.Click
         dlgResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Hide()
+        Me.DialogResult = dlgResult
     End Sub
 
     Private Sub LinkLabel1_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
@@ -268,8 +269,7 @@ Public Class FrmSetCaption
     End Sub
 
     Private Sub FrmSetMessageTemplate_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Hide does not raise FormClosing, so the main panel is made visible again only when this
-        ' form is actually closed.
+        ' Raised whenever the dialog ends, so the main panel is made visible again.
         FrmMain.MainPanel.Visible = True
     End Sub
 
