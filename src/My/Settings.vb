@@ -1,7 +1,8 @@
 Namespace My
     ''' <summary>
     ''' The program's settings: the addresses of the services that it talks to. LordaNia.exe.config
-    ''' holds their values; the README says how to point them at this machine.
+    ''' holds their values; the README says how to point them at this machine. They are application-
+    ''' scoped because Mono reads no user-scoped value from that file.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -9,7 +10,7 @@ Namespace My
         Public Shared ReadOnly Property [Default] As MySettings = CType(Synchronized(New MySettings()), MySettings)
 
         ''' <summary>The licence server's base address.</summary>
-        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("http://127.0.0.1:8765/")>
+        <Global.System.Configuration.ApplicationScopedSetting(), Global.System.Configuration.DefaultSettingValue("http://127.0.0.1:8765/")>
         Public Property LicenseServer As String
             Get
                 Return CStr(Me("LicenseServer"))
@@ -20,7 +21,7 @@ Namespace My
         End Property
 
         ''' <summary>The host (host:port) whose answer tells that the internet can be reached.</summary>
-        <Global.System.Configuration.UserScopedSetting(), Global.System.Configuration.DefaultSettingValue("web.whatsapp.com:443")>
+        <Global.System.Configuration.ApplicationScopedSetting(), Global.System.Configuration.DefaultSettingValue("web.whatsapp.com:443")>
         Public Property ConnectionHost As String
             Get
                 Return CStr(Me("ConnectionHost"))
