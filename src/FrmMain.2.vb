@@ -410,7 +410,8 @@ Partial Public Class FrmMain
         Dim frmabout As New FrmSendingMode()
         ' The schedule dialog appears only when the triggering control's Name equals
         ' GetString1482, using late binding on sender. There, cancelling aborts the send; other
-        ' senders leave RefDate untouched.
+        ' senders send now.
+        FrmBulkSender.RefDate = Now
         If sender.Name = StringTable.GetString1482() Then
             If frmabout.ShowDialog() = DialogResult.OK Then
                 FrmBulkSender.RefDate = frmabout.DatetoSend 'fix date
