@@ -33,9 +33,18 @@ Public Class SendTests
         main.ListNumbers.Items.Add(row)
     End Sub
 
-    ''' <summary>Clicks a send button with the answers queued: keep the numbers, then the delivery mode.</summary>
-    Private Shared Sub ClickSend(button As Button, Optional mode As Integer = 1)
+    ''' <summary>
+    ''' Clicks a send button with the answers queued: keep the numbers, the time when scheduled, then
+    ''' the delivery mode (0: cancel).
+    ''' </summary>
+    Private Shared Sub ClickSend(button As Button, Optional mode As Integer = 1, Optional time As Date = Nothing)
         Ui.AnswerMessage(DialogResult.No)
+        If time <> Nothing Then
+            Ui.Answer(Sub(f)
+                          CType(f, FrmSendingMode).dtpSendAt.Value = time
+                          CType(f, FrmSendingMode).btnOK.PerformClick()
+                      End Sub)
+        End If
         Ui.Answer(Sub(f)
                       Dim dlg = CType(f, FrmSelectDeliveryMode)
                       If mode = 0 Then dlg.DialogResult = DialogResult.Cancel : Return
@@ -48,13 +57,6 @@ Public Class SendTests
                    sender.nudMaxPause.Value = 0
                    button.PerformClick()
                End Sub)
-    End Sub
-
-    Private Shared Sub ScheduleAt(time As Date)
-        Ui.Answer(Sub(f)
-                      CType(f, FrmSendingMode).dtpSendAt.Value = time
-                      CType(f, FrmSendingMode).btnOK.PerformClick()
-                  End Sub)
     End Sub
 
     Private Shared Sub WaitUntilDone()
@@ -144,7 +146,7 @@ Public Class SendTests
     End Sub
 
     <Fact>
-    Public Sub ScheduleWaitsUntilItsTimeAndALaterSendNowDoesNot()
+    Public Sub SendNowAfterACancelledScheduleSendsAtOnceAndAScheduleWaits()
         Ui.Reset()
         Dim box = StandIn(True)
         Dim main = Ui.Main
@@ -152,24 +154,21 @@ Public Class SendTests
                    AddContact(main, "Ana", "15551230001")
                    main.MessageTextBox.Text = "Hello"
                End Sub)
-        ' A schedule whose delivery mode is cancelled leaves its time behind on the default instance.
-        ScheduleAt(Now.AddHours(1))
-        ClickSend(main.btnScheduleSend, 0)
-        ScheduleAt(Now.AddSeconds(2))
-        ClickSend(main.btnScheduleSend)
-        Ui.Settle(1000)
-        Dim early = Outbox(box).Count
-        WaitUntilDone()
-        Dim scheduled = Outbox(box).Count
-        Ui.Run(Sub() LordaNia.My.MyProject.Forms.FrmBulkSender.Close())
+        ' A schedule whose delivery mode is cancelled leaves its time on the default instance.
+        ClickSend(main.btnScheduleSend, 0, Now.AddHours(1))
         ClickSend(main.btnSendNow)
         Ui.Settle(1000)
         Dim immediate = Outbox(box).Count
         WaitUntilDone()
+        ClickSend(main.btnScheduleSend, 1, Now.AddSeconds(2))
+        Ui.Settle(1000)
+        Dim early = Outbox(box).Count
+        WaitUntilDone()
+        Dim scheduled = Outbox(box).Count
         CleanUp(main)
 
         Assert.Empty(Ui.Unanswered)
-        Assert.Equal({0, 1, 2}, {early, scheduled, immediate})
+        Assert.Equal({1, 1, 2}, {immediate, early, scheduled})
     End Sub
 
     <Theory>
