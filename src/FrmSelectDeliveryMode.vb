@@ -25,7 +25,7 @@ Public Class FrmSelectDeliveryMode
         FormBorderStyle = FormBorderStyle.FixedDialog
         MaximizeBox = False
         MinimizeBox = False
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         Text = "Delivery mode"
     End Sub
 

@@ -8,10 +8,10 @@ Public Class SendTests
     ''' <summary>A stand-in data folder whose main account is logged in or not; returns its outbox path.</summary>
     Private Shared Function StandIn(loggedIn As Boolean) As String
         Dim dir = Path.Combine(Path.GetTempPath(), "send-standin-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(Path.Combine(dir, "main-account"))
-        File.WriteAllText(Path.Combine(dir, "main-account", "state.json"), "{""loggedIn"": " & loggedIn.ToString().ToLower() & ", ""me"": ""15550000001""}")
+        Directory.CreateDirectory(Path.Combine(dir, FrmBrowser.MainAccount))
+        File.WriteAllText(Path.Combine(dir, FrmBrowser.MainAccount, "state.json"), "{""loggedIn"": " & loggedIn.ToString().ToLower() & "}")
         Environment.SetEnvironmentVariable("WHATSAPP_STANDIN_DIR", dir)
-        Return Path.Combine(dir, "main-account", "outbox.jsonl")
+        Return Path.Combine(dir, FrmBrowser.MainAccount, "outbox.jsonl")
     End Function
 
     Private Shared Function Hidden(member As String) As String
@@ -37,7 +37,7 @@ Public Class SendTests
     ''' Clicks a send button with the answers queued: keep the numbers, the time when scheduled, then
     ''' the delivery mode (0: cancel).
     ''' </summary>
-    Private Shared Sub ClickSend(button As Button, Optional mode As Integer = 1, Optional time As Date = Nothing)
+    Private Shared Sub ClickSend(button As Button, Optional mode As Integer = 1, Optional time As Date = Nothing, Optional pause As Integer = 0)
         Ui.AnswerMessage(DialogResult.No)
         If time <> Nothing Then
             Ui.Answer(Sub(f)
@@ -53,8 +53,8 @@ Public Class SendTests
                   End Sub)
         Ui.Run(Sub()
                    Dim sender = LordaNia.My.MyProject.Forms.FrmBulkSender
-                   sender.nudMinPause.Value = 0
-                   sender.nudMaxPause.Value = 0
+                   sender.nudMinPause.Value = pause
+                   sender.nudMaxPause.Value = pause
                    button.PerformClick()
                End Sub)
     End Sub
@@ -111,16 +111,12 @@ Public Class SendTests
         CleanUp(main)
 
         Assert.Empty(Ui.Unanswered)
-        Assert.Equal(6, sent.Count)
         Assert.Equal({"15551230001@c.us", "15551230001@c.us", "15551230002@c.us", "15551230002@c.us", "15551230003@c.us", "15551230003@c.us"}, sent.Select(Function(s) s.Value(Of String)("chatId")))
         Assert.Equal("Hi Ana Lopez A1/A10", sent(0).Value(Of String)("text"))
         Assert.Contains(sent(2).Value(Of String)("text"), {"Hello Ben", "Dear Ben"})
         Assert.StartsWith("Hi Cy ", sent(4).Value(Of String)("text"))
-        Assert.Equal("Shop", sent(0)("buttons")(0).Value(Of String)("title"))
-        Assert.Single(sent(0)("buttons"))
-        Assert.Equal(image, sent(1).Value(Of String)("file"))
-        Assert.Equal("Photo of Ben", sent(3).Value(Of String)("caption"))
-        Assert.Equal("Call", sent(3)("buttons")(0).Value(Of String)("title"))
+        Assert.Equal("Shop", sent(0)("buttons").Single().Value(Of String)("title"))
+        Assert.Equal({image, "Photo of Ben", "Call"}, {sent(1).Value(Of String)("file"), sent(3).Value(Of String)("caption"), sent(3)("buttons").Single().Value(Of String)("title")})
         Assert.Equal(3, Split(log, StringTable.GetString130()).Length - 1)
     End Sub
 
@@ -200,5 +196,57 @@ Public Class SendTests
         Assert.Empty(Ui.Unanswered)
         If message <> "" Then Assert.Contains(Hidden(message), shown)
         Assert.Empty(Outbox(box))
+    End Sub
+
+    <Fact>
+    Public Sub AllAccountsModeSendsThroughTheLoggedInAccountsInTurn()
+        Ui.Reset()
+        Dim box = StandIn(True)
+        Dim second = Path.Combine(Path.GetDirectoryName(Path.GetDirectoryName(box)), "second")
+        Directory.CreateDirectory(second)
+        File.WriteAllText(Path.Combine(second, "state.json"), "{""loggedIn"": true}")
+        Dim main = Ui.Main
+        Dim added = Ui.Run(Function()
+                               Dim list = {"second", "third"}.Select(Function(n) New WaChannel With {.AccountName = n, .WA = New WAWebview2}).ToList()
+                               list.ForEach(Sub(c) c.WA.Initialize(c.AccountName))
+                               Core.AccountRegistry.Channels.AddRange(list)
+                               For k = 1 To 3
+                                   AddContact(main, "C" & k, "1555123000" & k)
+                               Next
+                               main.MessageTextBox.Text = "Hello"
+                               Return list
+                           End Function)
+        Ui.Settle(500)
+        ClickSend(main.btnSendNow, 2)
+        WaitUntilDone()
+        CleanUp(main)
+        Ui.Run(Sub() added.ForEach(Sub(c)
+                                       Core.AccountRegistry.Channels.Remove(c)
+                                       c.WA.Dispose()
+                                   End Sub))
+
+        Assert.Equal({"15551230001@c.us", "15551230003@c.us"}, Outbox(box).Select(Function(s) s.Value(Of String)("chatId")))
+        Assert.Equal({"15551230002@c.us"}, Outbox(Path.Combine(second, "outbox.jsonl")).Select(Function(s) s.Value(Of String)("chatId")))
+    End Sub
+
+    <Fact>
+    Public Sub StopLeavesTheRemainingContactsUnsent()
+        Ui.Reset()
+        Dim box = StandIn(True)
+        Dim main = Ui.Main
+        Ui.Run(Sub()
+                   AddContact(main, "Ana", "15551230001")
+                   AddContact(main, "Ben", "15551230002")
+                   main.MessageTextBox.Text = "Hello"
+               End Sub)
+        ClickSend(main.btnSendNow, pause:=5)
+        Ui.Settle(500)
+        Ui.Run(Sub() LordaNia.My.MyProject.Forms.FrmBulkSender.btnStop.PerformClick())
+        WaitUntilDone()
+        Dim results = Ui.Run(Function() LordaNia.My.MyProject.Forms.FrmBulkSender.lvResults.Items.Cast(Of ListViewItem).Select(Function(r) r.SubItems(2).Text).ToList())
+        CleanUp(main)
+
+        Assert.Equal({"Sent", "Not sent"}, results)
+        Assert.Single(Outbox(box))
     End Sub
 End Class
