@@ -210,7 +210,7 @@ Public Class FrmCampaign
     ''' </summary>
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         Try
-            For Each lvt As ListViewItem In Me.listNumbers.Items
+            For Each lvt As ListViewItem In Me.listNumbers.Items.Cast(Of ListViewItem).ToList()
                 If lvt.Checked = True Then
                     lvt.Remove()
                 End If

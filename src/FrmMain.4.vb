@@ -84,8 +84,8 @@ Partial Public Class FrmMain
 
     Private Sub ShowPrimaryDialog(sender As Object, e As EventArgs)
         ' Shown modally through the form's default instance, so this window waits until the dialog
-        ' closes.
-        FrmMessageTemplate.ShowDialog()
+        ' closes; on OK the chosen template's message fills the message box.
+        If FrmMessageTemplate.ShowDialog() = DialogResult.OK Then MessageTextBox.Text = FrmMessageTemplate.TxtMessage.Text
     End Sub
 
     Private Sub ShowHostedControl(sender As Object, e As EventArgs)

@@ -1689,6 +1689,8 @@ Partial Class FrmMain
         Me.Panel5.Controls.Add(Me.BtnStrike)
         Me.Panel5.Controls.Add(Me.btnEmoji)
         Me.Panel5.Controls.Add(Me.btnInsert)
+        Me.Panel5.Controls.Add(Me.Button1)
+        Me.Panel5.Controls.Add(Me.btnSave)
         Me.Panel5.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel5.Location = New System.Drawing.Point(3, 39)
         Me.Panel5.Name = "Panel5"
@@ -2297,8 +2299,6 @@ Partial Class FrmMain
         Me.Panel2.Controls.Add(Me.btnRenew)
         Me.Panel2.Controls.Add(Me.btnNumberFilter)
         Me.Panel2.Controls.Add(Me.btnReset)
-        Me.Panel2.Controls.Add(Me.btnSave)
-        Me.Panel2.Controls.Add(Me.Button1)
         Me.Panel2.Controls.Add(Me.Button3)
         Me.Panel2.Controls.Add(Me.Button18)
         Me.Panel2.Controls.Add(Me.PictureBox1)
@@ -2472,20 +2472,20 @@ Partial Class FrmMain
         '
         'btnSave
         '
-        Me.btnSave.Location = New System.Drawing.Point(0, 0)
+        Me.btnSave.Location = New System.Drawing.Point(386, 0)
         Me.btnSave.Name = "btnSave"
-        Me.btnSave.Size = New System.Drawing.Size(10, 10)
-        Me.btnSave.TabIndex = 21
-        Me.btnSave.Text = "Save"
+        Me.btnSave.Size = New System.Drawing.Size(96, 28)
+        Me.btnSave.TabIndex = 6
+        Me.btnSave.Text = "Save template..."
         Me.btnSave.UseVisualStyleBackColor = True
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(0, 0)
+        Me.Button1.Location = New System.Drawing.Point(292, 0)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(10, 10)
-        Me.Button1.TabIndex = 22
-        Me.Button1.Text = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(90, 28)
+        Me.Button1.TabIndex = 5
+        Me.Button1.Text = "Templates..."
         Me.Button1.UseVisualStyleBackColor = True
         '
         'Button3
@@ -2624,6 +2624,8 @@ Partial Class FrmMain
         AddHandler Me.menuSaveMessage.Click, AddressOf SaveLogToFile
         AddHandler Me.menuImportMessage.Click, AddressOf LoadTextFileIntoEditor
         AddHandler Me.menuClearMessage.Click, AddressOf ClearCurrentText
+        AddHandler Me.Button1.Click, AddressOf ShowPrimaryDialog
+        AddHandler Me.btnSave.Click, Sub() FrmTemplateName.ShowDialog()
         '
         'Attachments
         '
