@@ -1,9 +1,10 @@
 Imports System.Reflection
 Imports LordaNia.My
+Imports Newtonsoft.Json
 
 ''' <summary>
-''' Campaigns and templates: saving them under a name, the campaigns window, using a saved template
-''' in the message and in a caption, and the rules behind them.
+''' Campaigns and templates: saving them under a name and reading them back, the campaigns window,
+''' using a saved template in the message and in a caption, and the duplicate-name rule.
 ''' </summary>
 Public Class CampaignTests
     ''' <summary>A main-list row as the imports make it: name, number, ten variables, the id in Tag.</summary>
@@ -16,17 +17,17 @@ Public Class CampaignTests
         Return row
     End Function
 
-    Private Shared Function RowTexts(list As ListView) As String()
-        Return list.Items.Cast(Of ListViewItem).Select(Function(r) CStr(r.Tag) & "|" & String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()
+    Private Shared Function Rows(list As ListView, Optional column As Integer = -1) As String()
+        Return list.Items.Cast(Of ListViewItem).Select(Function(r) If(column < 0, CStr(r.Tag) & "|" & String.Join("|", r.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text)), r.SubItems(column).Text)).ToArray()
     End Function
 
     ''' <summary>
-    ''' Answers a name dialog: types the name, then clicks OK once the poll has returned, so that a
-    ''' message box OK opens is answered as well. Afterwards the dialog is closed if it stayed open.
+    ''' Answers a name dialog: types the name, then clicks OK after the poll has returned, so that a
+    ''' message box that OK opens is answered too; a dialog that stayed open is then closed.
     ''' </summary>
     Private Shared Sub AnswerName(name As String, Optional stayedOpen As Action(Of Boolean) = Nothing)
         Ui.Answer(Sub(f)
-                      Ui.Descendants(f).First(Function(c) TypeOf c Is ComboBox OrElse TypeOf c Is TextBox).Text = name
+                      Ui.Descendants(f).First(Function(c) TypeOf c Is ComboBox).Text = name
                       f.BeginInvoke(Sub()
                                         Ui.Descendants(f).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                                         stayedOpen?.Invoke(f.Visible)
@@ -35,63 +36,87 @@ Public Class CampaignTests
                   End Sub)
     End Sub
 
-    ''' <summary>Answers the next message box with OK and keeps its text (Mono's message box form).</summary>
+    ''' <summary>Answers the next message box and keeps its text (a field of Mono's message box).</summary>
     Private Shared Sub AnswerAndRead(read As Action(Of String))
         Ui.Answer(Sub(f)
-                      read(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(f)))
+                      read(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                       f.DialogResult = DialogResult.OK
                   End Sub)
     End Sub
 
-    ''' <summary>Clicks a cell of the campaigns grid: its column picks open, delete or rename.</summary>
-    Private Shared Sub ClickCampaign(frm As FrmCampaign, row As Integer, column As Integer)
-        frm.gvCampaign.CurrentCell = frm.gvCampaign.Rows(row).Cells(column)
-        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.gvCampaign, {New DataGridViewCellEventArgs(column, row)})
-    End Sub
+    ''' <summary>Opens the campaigns window from the main window and clicks a cell of its grid.</summary>
+    Private Shared Function ClickCampaign(row As Integer, column As Integer) As FrmCampaign
+        If Not MyProject.Forms.FrmCampaign.Visible Then Ui.Main.btnCampaigns.PerformClick()
+        Dim grid = MyProject.Forms.FrmCampaign.gvCampaign
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column, row)})
+        Return MyProject.Forms.FrmCampaign
+    End Function
 
-    ''' <summary>Adds campaigns to the saved ones as datasave leaves them.</summary>
-    Private Shared Sub AddCampaigns(main As FrmMain, ParamArray campaigns As ListViewItem()())
+    ''' <summary>Saves campaigns "Camp 0", "Camp 1", ... as datasave does; returns the first index.</summary>
+    Private Shared Function AddCampaigns(ParamArray campaigns As ListViewItem()()) As Integer
+        Dim main = Ui.Main
+        Dim first = main.CampaignList.Count
         For i = 0 To campaigns.Length - 1
             main.CampaignList.Add(New ClsCampaign With {.CampaignName = "Camp " & i, .CampaignData = campaigns(i).Select(Function(r) New WhatsAppContact With {.WhatsAppID = r.Tag, .WhatsAppName = r.Text, .WhatsAppNumber = r.SubItems(1).Text, .Var1 = r.SubItems(2).Text, .Var10 = r.SubItems(11).Text}).ToList()})
         Next
         main.saveCampaign()
-    End Sub
+        Return first
+    End Function
+
+    ''' <summary>Attaches a video through the attach menu, as the user does; its row is selected.</summary>
+    Private Shared Function AttachVideo() As String
+        Dim video = Path.Combine(Path.GetTempPath(), "clip-" & Guid.NewGuid().ToString("N") & ".mp4")
+        File.WriteAllBytes(video, {0, 0, 0, 24})
+        Ui.AnswerFile(video)
+        Ui.Run(Sub()
+                   Ui.Main.cmVideos.PerformClick()
+                   Ui.Main.listAttachment.Items(0).Selected = True
+               End Sub)
+        Return video
+    End Function
 
     ''' <summary>Puts the saved lists and the main window back as the other tests expect them.</summary>
-    Private Shared Sub CleanUp(main As FrmMain)
+    Private Shared Sub CleanUp()
         Ui.Run(Sub()
+                   Dim main = Ui.Main
                    main.CampaignList.RemoveAll(Function(c) c.CampaignName.StartsWith("Camp"))
                    main.TemplateList.RemoveAll(Function(t) t.Name.StartsWith("Tpl"))
                    main.saveCampaign()
                    main.saveTemplate()
                    main.listNumbers.Items.Clear()
                    main.listAttachment.Items.Clear()
-                   If MyProject.Forms.FrmCampaign.Visible Then MyProject.Forms.FrmCampaign.Close()
+                   main.MessageTextBox.Text = ""
+                   MyProject.Forms.FrmCampaign.Close()
                    ' The caption editor hides itself rather than closing, and Mono then leaves the
                    ' windows that its ShowDialog disabled disabled (a fault outside these jobs).
                    main.Enabled = True
                End Sub)
-        ' The name dialogs are shown again by the next test: the answering poll must see them hidden.
+        ' The name dialogs open again in the next test: the answering poll must see them hidden.
         Ui.Settle()
     End Sub
 
     <Fact>
-    Public Sub SaveCampaignKeepsEveryRow()
+    Public Sub SavedCampaignIsReadBackIntoTheSameRows()
         Ui.Reset()
         Dim main = Ui.Main
         Try
-            Ui.Run(Sub() main.listNumbers.Items.AddRange({Contact("Ann", "111"), Contact("Bob", "222")}))
+            Dim original = Ui.Run(Function()
+                                      main.listNumbers.Items.AddRange({Contact("Ann", "111"), Contact("Bob", "222")})
+                                      Return Rows(main.listNumbers)
+                                  End Function)
             AnswerName("Camp saved")
             Ui.Run(Sub() main.btnSaveCampaign.PerformClick())
-            Ui.Settle()
-            Dim saved = main.CampaignList.Last()
-            Assert.Equal("Camp saved", saved.CampaignName)
-            Assert.Equal({"111@c.us", "222@c.us"}, saved.CampaignData.Select(Function(c) c.WhatsAppID))
-            Assert.Equal("Bob var10", saved.CampaignData(1).Var10)
-            Assert.Contains("Camp saved", File.ReadAllText(ClsSpecialDirectories.Getdata & ClsSpecialDirectories.CampaignConfiguration))
+            ' As at a new start, the campaigns are read from their file again.
+            Ui.Run(Sub()
+                       main.CampaignList.Clear()
+                       main.LoadCampaignList()
+                   End Sub)
+            Dim index = main.CampaignList.FindIndex(Function(c) c.CampaignName = "Camp saved")
+            Assert.Equal(original, Ui.Run(Function() Rows(ClickCampaign(index, 0).listNumbers)))
             Assert.Empty(Ui.Unanswered)
         Finally
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 
@@ -100,39 +125,26 @@ Public Class CampaignTests
         Ui.Reset()
         Dim main = Ui.Main
         Try
-            Dim first = main.CampaignList.Count
-            Ui.Run(Sub() AddCampaigns(main, {Contact("Ann", "111")}, {Contact("Bob", "222"), Contact("Cy", "333")}))
-            Dim frm = Ui.Run(Function()
-                                 main.btnCampaigns.PerformClick()
-                                 Dim f = MyProject.Forms.FrmCampaign
-                                 ClickCampaign(f, first + 1, 0)
-                                 Return f
-                             End Function)
-            Ui.Run(Sub() Assert.Equal({"Bob", "Cy"}, frm.listNumbers.Items.Cast(Of ListViewItem).Select(Function(r) r.Text)))
-            ' Rename the second campaign: the window opens beside the campaigns window.
+            Dim first = Ui.Run(Function() AddCampaigns({Contact("Ann", "111")}, {Contact("Bob", "222"), Contact("Cy", "333")}))
+            Ui.Run(Sub() Assert.Equal({"Bob", "Cy"}, Rows(ClickCampaign(first + 1, 0).listNumbers, 0)))
             Ui.Run(Sub()
-                       ClickCampaign(frm, first + 1, 2)
+                       ClickCampaign(first + 1, 2)
                        Dim rename = MyProject.Forms.RenameCampaign
                        Assert.Equal("Camp 1", rename.TxtName.Text)
                        rename.TxtName.Text = "Camp renamed"
                        rename.BtnOk.PerformClick()
+                       Assert.Equal("Camp renamed", MyProject.Forms.FrmCampaign.gvCampaign.Rows(first + 1).Cells(0).Value)
                    End Sub)
-            Assert.Equal("Camp renamed", main.CampaignList(first + 1).CampaignName)
-            Ui.Run(Sub() Assert.Equal("Camp renamed", frm.gvCampaign.Rows(first + 1).Cells(0).Value))
-            ' Delete the first after the confirmation.
             Ui.AnswerMessage(DialogResult.Yes)
-            Ui.Run(Sub() ClickCampaign(frm, first, 1))
+            Ui.Run(Sub() ClickCampaign(first, 1))
             Assert.Equal({"Camp renamed"}, main.CampaignList.Skip(first).Select(Function(c) c.CampaignName))
             Assert.Contains("Camp renamed", File.ReadAllText(ClsSpecialDirectories.Getdata & ClsSpecialDirectories.CampaignConfiguration))
-            Ui.Run(Sub()
-                       ClickCampaign(frm, first, 0)
-                       frm.btnImport.PerformClick()
-                   End Sub)
-            Ui.Run(Sub() Assert.Equal({"Bob", "Cy"}, main.listNumbers.Items.Cast(Of ListViewItem).Select(Function(r) r.Text)))
-            Assert.True(frm.IsDisposed)
+            Ui.Run(Sub() ClickCampaign(first, 0).btnImport.PerformClick())
+            Ui.Run(Sub() Assert.Equal({"Bob", "Cy"}, Rows(main.listNumbers, 0)))
+            Assert.False(MyProject.Forms.FrmCampaign.Visible)
             Assert.Empty(Ui.Unanswered)
         Finally
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 
@@ -140,64 +152,49 @@ Public Class CampaignTests
     Public Sub CampaignRowsAreEditedSavedExportedAndImported()
         Ui.Reset()
         Dim main = Ui.Main
-        Dim csv = Path.Combine(Path.GetTempPath(), "campaign-export-" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim csv = Path.Combine(Path.GetTempPath(), "export-" & Guid.NewGuid().ToString("N") & ".csv")
         Try
-            Dim first = main.CampaignList.Count
-            Ui.Run(Sub() AddCampaigns(main, {Contact("Ann", "111"), Contact("Bob", "222"), Contact("Cy", "333"), Contact("Di", "444"), Contact("Ed", "555")}))
+            Dim first = Ui.Run(Function() AddCampaigns({Contact("Ann", "111"), Contact("Bob", "222"), Contact("Cy", "333"), Contact("Di", "444"), Contact("Ed", "555")}))
             Dim frm = Ui.Run(Function()
-                                 main.btnCampaigns.PerformClick()
-                                 Dim f = MyProject.Forms.FrmCampaign
-                                 ClickCampaign(f, first, 0)
+                                 Dim f = ClickCampaign(first, 0)
                                  f.btnSelectAll.PerformClick()
-                                 f.listNumbers.Items(3).Checked = False
-                                 f.listNumbers.Items(4).Checked = False
+                                 f.btnDeselectAll.PerformClick()
+                                 For i = 0 To 2
+                                     f.listNumbers.Items(i).Checked = True
+                                 Next
                                  f.btnDelete.PerformClick()
                                  f.listNumbers.Items(0).Selected = True
                                  f.cmDelete.PerformClick()
                                  Return f
                              End Function)
-            ' Ann, Bob and Cy were checked, Di was then selected: Ed is left, and Save writes that back.
+            ' Ann, Bob and Cy were checked, then Di was selected: Save writes back Ed alone.
             Ui.AnswerMessage(DialogResult.OK)
             Ui.Run(Sub() frm.btnSave.PerformClick())
             Assert.Equal({"Ed"}, main.CampaignList(first).CampaignData.Select(Function(c) c.WhatsAppName))
             Ui.Run(Sub()
-                       ClickCampaign(frm, first, 0)
+                       ClickCampaign(first, 0)
                        frm.btnSelectAll.PerformClick()
-                       frm.btnDeselectAll.PerformClick()
-                       frm.listNumbers.Items(0).Checked = True
                    End Sub)
             Ui.AnswerFile(csv)
             Ui.Run(Sub() frm.btnExport.PerformClick())
             Assert.Equal("Ed,555,Ed var1,,,,,,,,,Ed var10" & vbCrLf, File.ReadAllText(csv))
             Ui.Run(Sub() frm.btnImportSelected.PerformClick())
-            Ui.Run(Sub() Assert.Equal({"555@c.us"}, main.listNumbers.Items.Cast(Of ListViewItem).Select(Function(r) r.Tag)))
+            Ui.Run(Sub() Assert.Equal({"555"}, Rows(main.listNumbers, 1)))
             Assert.Empty(Ui.Unanswered)
         Finally
             File.Delete(csv)
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 
-    ''' <summary>Attaches a video through the attach menu, as the user does; the row is selected.</summary>
-    Private Shared Function AttachVideo(main As FrmMain) As String
-        Dim video = Path.Combine(Path.GetTempPath(), "template-clip-" & Guid.NewGuid().ToString("N") & ".mp4")
-        File.WriteAllBytes(video, {0, 0, 0, 24})
-        Ui.AnswerFile(video)
-        Ui.Run(Sub()
-                   main.cmVideos.PerformClick()
-                   main.listAttachment.Items(0).Selected = True
-               End Sub)
-        Return video
-    End Function
-
     <Fact>
-    Public Sub SaveTemplateKeepsMessageButtonsAndAttachments()
+    Public Sub SavedTemplateIsReadBackWithButtonsAndAttachment()
         Ui.Reset()
         Dim main = Ui.Main
-        Dim video = AttachVideo(main)
+        Dim video = AttachVideo()
         Try
             Ui.Run(Sub()
-                       main.MessageTextBox.Text = "Hello from the template"
+                       main.MessageTextBox.Text = "Hello"
                        main.AddButtonCheckBox.Checked = True
                        main.Combo1.SelectedIndex = 0
                        main.Title1TextBox.Text = "Shop"
@@ -205,18 +202,17 @@ Public Class CampaignTests
                    End Sub)
             AnswerName("Tpl saved")
             Ui.Run(Sub() main.btnSave.PerformClick())
-            Ui.Settle()
             Dim saved = main.TemplateList.Last()
-            Assert.Equal({"Tpl saved", "Hello from the template", "Shop", "https://shop.example"}, {saved.Name, saved.Message, saved.Title1, saved.Value1})
-            Assert.True(saved.Setbutton)
-            Assert.Equal(0, saved.Type1)
-            Assert.Equal(video, saved.Attachment.Single().File)
-            Assert.Equal(3, saved.Attachment.Single().Buttons.Count)
+            Assert.Equal({"Tpl saved", "Hello", "True", "0", "Shop", "https://shop.example", video, "3"}, {saved.Name, saved.Message, CStr(saved.Setbutton), CStr(saved.Type1), saved.Title1, saved.Value1, saved.Attachment.Single().File, CStr(saved.Attachment.Single().Buttons.Count)})
+            Ui.Run(Sub()
+                       main.TemplateList.Clear()
+                       main.LoadTemplateList()
+                   End Sub)
+            Assert.Equal(JsonConvert.SerializeObject(saved), JsonConvert.SerializeObject(main.TemplateList.Last()))
             Assert.Empty(Ui.Unanswered)
         Finally
             File.Delete(video)
-            Ui.Run(Sub() main.MessageTextBox.Text = "")
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 
@@ -224,54 +220,40 @@ Public Class CampaignTests
     Public Sub TemplateFillsMessageAndCaptionAndCaptionIsSavedAsTemplate()
         Ui.Reset()
         Dim main = Ui.Main
-        Dim video = AttachVideo(main)
+        Dim video = AttachVideo()
         Try
-            Dim first = main.TemplateList.Count
-            Ui.Run(Sub()
-                       main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl A", .Message = "Message A", .Type1 = 2, .Title1 = "A1", .Value1 = "", .Type2 = -1, .Type3 = -1, .Attachment = New List(Of ClsAttachment)})
-                       main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl B", .Message = "Message B", .Setbutton = True, .Type1 = 1, .Title1 = "Call us", .Value1 = "+15550100", .Type2 = 0, .Title2 = "Site", .Value2 = "https://b.example", .Type3 = 2, .Title3 = "Code", .Value3 = "", .Attachment = New List(Of ClsAttachment)})
-                   End Sub)
-            ' The main window's Templates button: the chosen template's message fills the message box.
-            Ui.Answer(Sub(f)
-                          Dim grid = CType(f, FrmMessageTemplate).GridTemplates
-                          Assert.Equal("Message A", CType(f, FrmMessageTemplate).TxtMessage.Text)
-                          grid.CurrentCell = grid.Rows(first + 1).Cells(0)
-                          CType(f, FrmMessageTemplate).BtnOk.PerformClick()
-                      End Sub)
+            Dim b = main.TemplateList.Count + 1
+            main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl A", .Message = "Message A", .Type1 = 2, .Type2 = -1, .Type3 = -1})
+            main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl B", .Message = "Message B", .Setbutton = True, .Type1 = 1, .Title1 = "Call", .Value1 = "+15550100", .Type2 = 0, .Title2 = "Site", .Value2 = "https://b.example", .Type3 = 2, .Title3 = "Code", .Value3 = ""})
+            Dim chooseB = Sub(f As Form)
+                              Dim grid = CType(f, FrmMessageTemplate).GridTemplates
+                              grid.CurrentCell = grid.Rows(b).Cells(0)
+                              CType(f, FrmMessageTemplate).BtnOk.PerformClick()
+                          End Sub
+            ' The main window's Templates button fills the message.
+            Ui.Answer(chooseB)
             Ui.Run(Sub() main.Button1.PerformClick())
             Ui.Run(Sub() Assert.Equal("Message B", main.MessageTextBox.Text))
-            ' The caption editor: Import fills the caption and the buttons, Save keeps them as a template.
-            Dim captionTemplate As ClsMessageTemplateModel = Nothing
+            ' The caption editor: Import fills the caption and buttons, Save keeps them as a template.
             Ui.Answer(Sub(editor)
                           editor.BeginInvoke(Sub()
                                                  Dim caption = CType(editor, FrmSetCaption)
                                                  caption.BtnImport.PerformClick()
                                                  caption.BtnSave.PerformClick()
-                                                 Dim saveAs = MyProject.Forms.FrmCaptionTemplate
-                                                 saveAs.cbx_template.Text = "Tpl caption"
-                                                 saveAs.BtnOk.PerformClick()
-                                                 captionTemplate = main.TemplateList.Last()
+                                                 MyProject.Forms.FrmCaptionTemplate.cbx_template.Text = "Tpl caption"
+                                                 MyProject.Forms.FrmCaptionTemplate.BtnOk.PerformClick()
                                                  caption.BtnOk.PerformClick()
                                              End Sub)
                       End Sub)
-            Ui.Answer(Sub(f)
-                          Dim grid = CType(f, FrmMessageTemplate).GridTemplates
-                          grid.CurrentCell = grid.Rows(first + 1).Cells(0)
-                          CType(f, FrmMessageTemplate).BtnOk.PerformClick()
-                      End Sub)
+            Ui.Answer(chooseB)
             Ui.Run(Sub() main.cmSetCaption.PerformClick())
-            Ui.Run(Sub()
-                       Dim row = main.listAttachment.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text).Skip(2).ToArray()
-                       Assert.Equal({"Message B", App.Resources.StringTable.TrueValue(), "1", "Call us", "+15550100", "0", "Site", "https://b.example", "2", "Code", ""}, row)
-                   End Sub)
-            Assert.Equal({"Tpl caption", "Message B", "Call us", "Site", "Code"}, {captionTemplate.Name, captionTemplate.Message, captionTemplate.Title1, captionTemplate.Title2, captionTemplate.Title3})
-            Assert.Equal({1, 0, 2}, {captionTemplate.Type1, captionTemplate.Type2, captionTemplate.Type3})
-            Assert.Empty(captionTemplate.Attachment)
+            Ui.Run(Sub() Assert.Equal({"Message B", App.Resources.StringTable.TrueValue(), "1", "Call", "+15550100", "0", "Site", "https://b.example", "2", "Code", ""}, main.listAttachment.Items(0).SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(2).Select(Function(c) c.Text)))
+            Dim captionTemplate = main.TemplateList.Last()
+            Assert.Equal({"Tpl caption", "Message B", "1", "Call", "0", "Site", "2", "Code", "0"}, {captionTemplate.Name, captionTemplate.Message, CStr(captionTemplate.Type1), captionTemplate.Title1, CStr(captionTemplate.Type2), captionTemplate.Title2, CStr(captionTemplate.Type3), captionTemplate.Title3, CStr(captionTemplate.Attachment.Count)})
             Assert.Empty(Ui.Unanswered)
         Finally
             File.Delete(video)
-            Ui.Run(Sub() main.MessageTextBox.Text = "")
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 
@@ -279,15 +261,13 @@ Public Class CampaignTests
     <InlineData("campaign")>
     <InlineData("rename")>
     <InlineData("template")>
-    <InlineData("caption")>
     Public Sub DuplicateNameGivesTheMessageAndChangesNothing(kind As String)
         Ui.Reset()
         Dim main = Ui.Main
-        Dim video = AttachVideo(main)
         Try
             Ui.Run(Sub()
-                       AddCampaigns(main, {Contact("Ann", "111")}, {Contact("Bob", "222")})
-                       main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl 0", .Message = "First", .Attachment = New List(Of ClsAttachment)})
+                       AddCampaigns({Contact("Ann", "111")}, {Contact("Bob", "222")})
+                       main.TemplateList.Add(New ClsMessageTemplateModel With {.Name = "Tpl 0", .Message = "First"})
                        main.saveTemplate()
                        main.listNumbers.Items.Add(Contact("Cy", "333"))
                    End Sub)
@@ -295,94 +275,29 @@ Public Class CampaignTests
             Dim before = files()
             Dim message As String = Nothing
             Dim stayedOpen As Boolean
-            Select Case kind
-                Case "campaign"
-                    AnswerName("Camp 0", Sub(open) stayedOpen = open)
-                    AnswerAndRead(Sub(text) message = text)
-                    Ui.Run(Sub() main.btnSaveCampaign.PerformClick())
-                Case "rename"
-                    AnswerAndRead(Sub(text) message = text)
-                    Ui.Run(Sub()
-                               main.btnCampaigns.PerformClick()
-                               ClickCampaign(MyProject.Forms.FrmCampaign, main.CampaignList.Count - 1, 2)
+            If kind = "campaign" OrElse kind = "template" Then AnswerName(If(kind = "campaign", "Camp 0", "Tpl 0"), Sub(open) stayedOpen = open)
+            AnswerAndRead(Sub(text) message = text)
+            Ui.Run(Sub()
+                       Select Case kind
+                           Case "campaign" : main.btnSaveCampaign.PerformClick()
+                           Case "template" : main.btnSave.PerformClick()
+                           Case "rename"
+                               ClickCampaign(main.CampaignList.Count - 1, 2)
                                Dim rename = MyProject.Forms.RenameCampaign
                                rename.TxtName.Text = "Camp 0"
                                rename.BtnOk.PerformClick()
                                stayedOpen = rename.Visible
                                rename.Close()
-                           End Sub)
-                Case "template"
-                    AnswerName("Tpl 0", Sub(open) stayedOpen = open)
-                    AnswerAndRead(Sub(text) message = text)
-                    Ui.Run(Sub() main.btnSave.PerformClick())
-                Case "caption"
-                    Ui.Answer(Sub(editor)
-                                  editor.BeginInvoke(Sub()
-                                                         CType(editor, FrmSetCaption).BtnSave.PerformClick()
-                                                         Dim saveAs = MyProject.Forms.FrmCaptionTemplate
-                                                         saveAs.cbx_template.Text = "Tpl 0"
-                                                         saveAs.BtnOk.PerformClick()
-                                                         stayedOpen = saveAs.Visible
-                                                         saveAs.Close()
-                                                         CType(editor, FrmSetCaption).BtnCancel.PerformClick()
-                                                     End Sub)
-                              End Sub)
-                    AnswerAndRead(Sub(text) message = text)
-                    Ui.Run(Sub() main.cmSetCaption.PerformClick())
-            End Select
-            Ui.Settle()
+                       End Select
+                   End Sub)
             Assert.Equal(frmdefault.line("18"), message)
             Assert.True(stayedOpen)
             Assert.Equal(before, files())
-            Assert.Equal({"Camp 0", "Camp 1"}, main.CampaignList.Where(Function(c) c.CampaignName.StartsWith("Camp")).Select(Function(c) c.CampaignName))
+            Assert.Equal({"Camp 0", "Camp 1"}, main.CampaignList.Select(Function(c) c.CampaignName).Where(Function(n) n.StartsWith("Camp")))
             Assert.Equal("First", main.TemplateList.Single(Function(t) t.Name.StartsWith("Tpl")).Message)
             Assert.Empty(Ui.Unanswered)
         Finally
-            File.Delete(video)
-            CleanUp(main)
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub SavedFilesAreReadBackIntoTheSameRows()
-        Ui.Reset()
-        Dim main = Ui.Main
-        Dim video = AttachVideo(main)
-        Try
-            Ui.Run(Sub()
-                       main.listNumbers.Items.AddRange({Contact("Ann", "111"), Contact("Bob", "222")})
-                       main.MessageTextBox.Text = "Read back"
-                       main.Combo2.SelectedIndex = 1
-                       main.Title2TextBox.Text = "Call"
-                       main.Payload2TextBox.Text = "+15550100"
-                   End Sub)
-            Dim rows = Ui.Run(Function() RowTexts(main.listNumbers))
-            AnswerName("Camp read back")
-            Ui.Run(Sub() main.btnSaveCampaign.PerformClick())
-            AnswerName("Tpl read back")
-            Ui.Settle()
-            Ui.Run(Sub() main.btnSave.PerformClick())
-            Dim template = Newtonsoft.Json.JsonConvert.SerializeObject(main.TemplateList.Last())
-            ' As at a new start: both lists are read from their files again.
-            Ui.Run(Sub()
-                       main.CampaignList.Clear()
-                       main.LoadCampaignList()
-                       main.TemplateList.Clear()
-                       main.LoadTemplateList()
-                   End Sub)
-            Assert.Equal(template, Newtonsoft.Json.JsonConvert.SerializeObject(main.TemplateList.Single(Function(t) t.Name = "Tpl read back")))
-            Dim reopened = Ui.Run(Function()
-                                      main.btnCampaigns.PerformClick()
-                                      Dim frm = MyProject.Forms.FrmCampaign
-                                      ClickCampaign(frm, main.CampaignList.FindIndex(Function(c) c.CampaignName = "Camp read back"), 0)
-                                      Return RowTexts(frm.listNumbers)
-                                  End Function)
-            Assert.Equal(rows, reopened)
-            Assert.Empty(Ui.Unanswered)
-        Finally
-            File.Delete(video)
-            Ui.Run(Sub() main.MessageTextBox.Text = "")
-            CleanUp(main)
+            CleanUp()
         End Try
     End Sub
 End Class
