@@ -2472,18 +2472,18 @@ Partial Class FrmMain
         '
         'btnSave
         '
-        Me.btnSave.Location = New System.Drawing.Point(386, 0)
+        Me.btnSave.Location = New System.Drawing.Point(366, 0)
         Me.btnSave.Name = "btnSave"
-        Me.btnSave.Size = New System.Drawing.Size(96, 28)
+        Me.btnSave.Size = New System.Drawing.Size(82, 28)
         Me.btnSave.TabIndex = 6
-        Me.btnSave.Text = "Save template..."
+        Me.btnSave.Text = "Save template"
         Me.btnSave.UseVisualStyleBackColor = True
         '
         'Button1
         '
-        Me.Button1.Location = New System.Drawing.Point(292, 0)
+        Me.Button1.Location = New System.Drawing.Point(290, 0)
         Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(90, 28)
+        Me.Button1.Size = New System.Drawing.Size(72, 28)
         Me.Button1.TabIndex = 5
         Me.Button1.Text = "Templates..."
         Me.Button1.UseVisualStyleBackColor = True

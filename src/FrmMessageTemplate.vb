@@ -29,6 +29,7 @@ Public Class FrmMessageTemplate
         GridTemplates.SetBounds(12, 12, 200, 320)
         GridTemplates.Columns.Add("TemplateName", "Name")
         GridTemplates.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        GridTemplates.BackgroundColor = SystemColors.Window
         GridTemplates.AllowUserToAddRows = False
         GridTemplates.ReadOnly = True
         GridTemplates.RowHeadersVisible = False
