@@ -417,6 +417,7 @@ Partial Public Class FrmMain
 
                 itm.Remove()
             Next
+            Statistics()
         End If
 
 
