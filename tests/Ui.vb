@@ -110,11 +110,18 @@ Public Module Ui
         End Get
     End Property
 
+    Private Sub ForgetHidden(sender As Object, e As EventArgs)
+        If Not CType(sender, Form).Visible Then _seen.Remove(CType(sender, Form))
+    End Sub
+
     Private Sub AnswerDialogs(sender As Object, e As EventArgs)
         _seen.RemoveWhere(Function(f) Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             If f.Modal AndAlso f.Visible AndAlso Not _seen.Contains(f) Then
                 _seen.Add(f)
+                ' A dialog shown again before the next tick is new again once it hides.
+                RemoveHandler f.VisibleChanged, AddressOf ForgetHidden
+                AddHandler f.VisibleChanged, AddressOf ForgetHidden
                 Dim answer As Action(Of Form) = Nothing
                 SyncLock _answers
                     If _answers.Count > 0 Then answer = _answers.Dequeue()
