@@ -88,9 +88,6 @@ Public Class CampaignTests
                    main.listAttachment.Items.Clear()
                    main.MessageTextBox.Text = ""
                    MyProject.Forms.FrmCampaign.Close()
-                   ' The caption editor hides itself rather than closing, and Mono then leaves the
-                   ' windows that its ShowDialog disabled disabled (a fault outside these jobs).
-                   main.Enabled = True
                End Sub)
         ' The name dialogs open again in the next test: the answering poll must see them hidden.
         Ui.Settle()
