@@ -6,7 +6,7 @@
 Public Class FrmCaptionTemplate
     Inherits FrmTemplateName
 
-    Protected Overrides Sub SaveTemplate()
+    Protected Overrides Sub Save()
         Dim editor = Application.OpenForms.OfType(Of FrmSetCaption)().LastOrDefault()
         If editor Is Nothing Then Return
         If FrmMain.TemplateList.Any(Function(t) t.Name = cbx_template.Text) Then
