@@ -47,7 +47,7 @@ Partial Public Class FrmMain
     Friend WithEvents menuNewBulk As System.Windows.Forms.ToolStripMenuItem
     ''' <summary>
     ''' Most fields named ToolStripMenuItemN in this class are ToolStripSeparator objects, which
-    ''' only draw a divider. ToolStripMenuItem32 is the exception: it is declared as a real
+    ''' only draw a divider. MenuItem32 is the exception: it is declared as a real
     ''' ToolStripMenuItem.
     ''' </summary>
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
@@ -189,7 +189,7 @@ Partial Public Class FrmMain
     Friend WithEvents cmImportFromWhatsAppGroups As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Panel9 As System.Windows.Forms.Panel
     ''' <summary>
-    ''' listAutoReply has only the chRuleName and chKeywords headers declared next to it. Subitems
+    ''' LstRules shows the chRuleName, chKeywords and chStatus columns. Subitems
     ''' beyond the columns a ListView actually holds are stored but not shown.
     ''' </summary>
     Friend WithEvents LstRules As System.Windows.Forms.ListView

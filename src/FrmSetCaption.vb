@@ -5,7 +5,7 @@ Imports App.Resources
 ''' Hosts the caption editor: formatting buttons and menu items splice marker or tag strings from
 ''' StringTable into TxtCaption at the caret, and three rows of type combo, title box and payload
 ''' box describe optional buttons. When the Add buttons box is ticked, OK runs validateButton before
-''' copying the text into Caption. OK and Cancel both hide the form rather than close it, so the
+''' copying the text into Caption. OK and Cancel both end the dialog by DialogResult, so the
 ''' caller reads Caption, dlgResult and ShowButtons from the still-live instance afterwards. Import
 ''' fills every field from a template chosen in FrmMessageTemplate, and Reset puts the caption and
 ''' the six boxes back to the GetString55 value.
@@ -17,14 +17,14 @@ Public Class FrmSetCaption
     ''' </summary>
     Public Caption As String
     ''' <summary>
-    ''' Stands in for Form.DialogResult because the form hides itself; callers check it after the
-    ''' form is hidden.
+    ''' Set with Form.DialogResult by OK and Cancel; callers check it after the dialog has
+    ''' ended.
     ''' </summary>
     Public dlgResult As System.Windows.Forms.DialogResult
     Dim isWorking As Boolean = False
     ''' <summary>
     ''' Mirrors AddButtonsCheck through cbAddButtons_CheckedChanged so the caller can read the
-    ''' choice after the form is hidden.
+    ''' choice after the dialog has ended.
     ''' </summary>
     Public ShowButtons As Boolean = False
     Sub New()
