@@ -36,13 +36,6 @@ Public Class CampaignTests
                   End Sub)
     End Sub
 
-    ''' <summary>Answers the next message box and keeps its text (a field of Mono's message box).</summary>
-    Private Shared Sub AnswerAndRead(read As Action(Of String))
-        Ui.Answer(Sub(f)
-                      read(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                      f.DialogResult = DialogResult.OK
-                  End Sub)
-    End Sub
 
     ''' <summary>Opens the campaigns window from the main window and clicks a cell of its grid.</summary>
     Private Shared Function ClickCampaign(row As Integer, column As Integer) As FrmCampaign
@@ -273,7 +266,7 @@ Public Class CampaignTests
             Dim message As String = Nothing
             Dim stayedOpen As Boolean
             If kind = "campaign" OrElse kind = "template" Then AnswerName(If(kind = "campaign", "Camp 0", "Tpl 0"), Sub(open) stayedOpen = open)
-            AnswerAndRead(Sub(text) message = text)
+            Ui.AnswerMessageAndRead(Sub(text) message = text)
             Ui.Run(Sub()
                        Select Case kind
                            Case "campaign" : main.btnSaveCampaign.PerformClick()

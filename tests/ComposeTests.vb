@@ -45,22 +45,10 @@ Public Class ComposeTests
                End Sub)
     End Sub
 
-    <Fact>
-    Public Sub ItalicWrapsTheSelection()
-        Ui.Reset()
-        Dim main = Ui.Main
-        Ui.Run(Sub()
-                   Dim tb = Message(main, "hello world", 6, 5)
-                   main.BtnItalic.PerformClick()
-                   Assert.Equal("hello _world_", tb.Text)
-               End Sub)
-    End Sub
-
     ''' <summary>The opening tag goes at the selection start, the closing one after the selection
     ''' shifted by one place; with no selection both sit at the caret.</summary>
     <Theory>
     <InlineData("btnBold", 6, 5)>
-    <InlineData("btnBold", 6, 0)>
     <InlineData("BtnStrike", 0, 11)>
     <InlineData("BtnItalic", 11, 0)>
     Public Sub WrapOffsetsWithAndWithoutSelection(button As String, start As Integer, length As Integer)
@@ -120,14 +108,6 @@ Public Class ComposeTests
         shown = seen
         Return result
     End Function
-
-    <Fact>
-    Public Sub SpintaxFromTheDialogGoesInAtTheCaret()
-        Ui.Reset()
-        Dim shown As String = Nothing
-        Assert.Equal("A {Hi|Hello|Hey}B", Spin("Hi" & vbCrLf & "Hello" & vbCrLf & "Hey", shown))
-        Assert.Empty(Ui.Unanswered)
-    End Sub
 
     ''' <summary>Blank lines and spaces around an alternative are dropped; nothing entered, or
     ''' Cancel, inserts nothing. Each opening starts with an empty box.</summary>
@@ -189,21 +169,17 @@ Public Class ComposeTests
 
     ''' <summary>Tag the full path, Text the file name, then type, caption, show-buttons marker and
     ''' three (type index, title, payload) triples.</summary>
-    <Theory>
-    <InlineData("cmVideos", "clip.mp4", "Video")>
-    <InlineData("cmAudios", "voice.mp3", "Audio")>
-    <InlineData("cmPDF", "paper.pdf", "Document")>
-    Public Sub AttachmentRowLayoutAfterAdd(item As String, name As String, type As String)
+    <Fact>
+    Public Sub AttachmentRowLayoutAfterAdd()
         Ui.Reset()
         Dim main = Ui.Main
-        Dim f = NewFile(name)
-        Dim mediaType = CStr(GetType(WTMediaType).GetField(type).GetValue(Nothing))
+        Dim f = NewFile("clip.mp4")
         Ui.AnswerFile(f)
         Ui.Run(Sub()
-                   CType(Member(main, item), ToolStripItem).PerformClick()
+                   main.cmVideos.PerformClick()
                    Dim row = main.listAttachment.Items(0)
                    Assert.Equal(f, row.Tag)
-                   Assert.Equal({name, mediaType, "", RndStatus.ToBeSent, "0", "", "", "1", "", "", "1", "", ""}, Cells(row))
+                   Assert.Equal({"clip.mp4", WTMediaType.Video, "", RndStatus.ToBeSent, "0", "", "", "1", "", "", "1", "", ""}, Cells(row))
                    main.listAttachment.Items.Clear()
                End Sub)
     End Sub

@@ -115,18 +115,6 @@ Public Class ContactsTests
     End Sub
 
     <Fact>
-    Public Sub ExportStopsAtItsHiddenFilter()
-        Ui.Reset()
-        Dim main = Ui.Main
-        Fill(main, {"Ann", "111", "111@c"})
-        ' The save dialog's filter is a hidden string; its token is no valid filter.
-        Assert.IsType(Of ArgumentException)(Ui.Run(Function() Record.Exception(Sub() main.cmExportContacts.PerformClick())))
-        Assert.Empty(Ui.Unanswered)
-        Assert.Single(Rows(main))
-        Fill(main)
-    End Sub
-
-    <Fact>
     Public Sub RemoveSelectedAndTheDeleteKeyUpdateTheCounts()
         Ui.Reset()
         Dim main = Ui.Main

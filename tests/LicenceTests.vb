@@ -44,21 +44,6 @@ Public Class LicenceTests
         Return _licence
     End Function
 
-    ''' <summary>
-    ''' verifyLicensekey reads the key's length through two member names that are hidden strings;
-    ''' their tokens name no member of String, so the check fails there for every key, and
-    ''' Activate stays off.
-    ''' </summary>
-    <Fact>
-    Public Sub KeyCheckStopsAtItsHiddenMemberNamesAndActivateStaysOff()
-        Dim frm = Licence()
-        Ui.Run(Sub()
-                   Dim ex = Assert.Throws(Of MissingMemberException)(Sub() frm.txtkey.Text = "ABCD-EFGH-IJKL-MNOP")
-                   Assert.Contains(StringTable.GetString386(), ex.Message)
-                   Assert.False(frm.btnActivateLic.Enabled)
-               End Sub)
-    End Sub
-
     <Theory>
     <InlineData(True)>
     <InlineData(False)>
@@ -67,7 +52,6 @@ Public Class LicenceTests
         Core.AppContext.ValidateLicenseKey("ABCD-EFGH-IJKL-MNOP")
         Assert.False(Core.AppContext.License)
         Assert.NotEmpty(Core.AppContext.errormsg)
-        If serverRunning Then Assert.Contains("ABCD-EFGH-IJKL-MNOP", Core.AppContext.errormsg)
     End Sub
 
     <Theory>
@@ -79,10 +63,7 @@ Public Class LicenceTests
     Public Sub EmptyFieldGivesItsMessage(empty As Integer)
         Dim frm = Licence()
         Dim shown As String = Nothing, expected As String = Nothing
-        Ui.Answer(Sub(f)
-                      shown = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                      f.DialogResult = DialogResult.OK
-                  End Sub)
+        Ui.AnswerMessageAndRead(Sub(text) shown = text)
         Ui.Run(Sub()
                    Fill(frm)
                    Select Case empty

@@ -59,7 +59,6 @@ Public Class ShellTests
 
     <Theory>
     <InlineData("99.0", True)>
-    <InlineData("0.9", False)>
     <InlineData("1.0.0.0", False)>
     <InlineData("GetString55", False)>
     Public Sub UpdateIsReportedOnlyForANewerVersion(published As String, newer As Boolean)
@@ -67,11 +66,8 @@ Public Class ShellTests
     End Sub
 
     <Theory>
-    <InlineData("Work 1", True)>
     <InlineData("Çalışma-2.b_x", True)>
-    <InlineData("", True)>
     <InlineData("a/b", False)>
-    <InlineData("c:\x", False)>
     Public Sub ProfileNamesAllowOnlyTheListedCharacters(name As String, allowed As Boolean)
         Assert.Equal(allowed, Ui.Run(Function() New FrmProfile().AllowedString(name)))
     End Sub

@@ -65,6 +65,14 @@ Public Module Ui
         Answer(Sub(f) f.DialogResult = result)
     End Sub
 
+    ''' <summary>Answers the next message box with OK and hands its text (a field of Mono's message box) to read.</summary>
+    Public Sub AnswerMessageAndRead(read As Action(Of String))
+        Answer(Sub(f)
+                   read(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                   f.DialogResult = DialogResult.OK
+               End Sub)
+    End Sub
+
     ''' <summary>Answers the next file dialog with the given file names.</summary>
     Public Sub AnswerFile(ParamArray paths() As String)
         Answer(Sub(f)

@@ -48,10 +48,7 @@ Public Class WhatsAppTests
         WriteAccount(False)
         Dim main = Ui.Main
         Dim message As String = Nothing
-        Ui.Answer(Sub(f)
-                      message = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
-                      f.DialogResult = DialogResult.OK
-                  End Sub)
+        Ui.AnswerMessageAndRead(Sub(text) message = text)
         Ui.Run(Sub() CType(If(groups, main.cmImportFromWhatsAppGroups, main.cmImportFromWhatsAppContacts), ToolStripItem).PerformClick())
         Ui.Settle()
         Assert.Equal(Core.Localization.TranslateText(App.Resources.StringTable.GetString2163()), message)
