@@ -58,7 +58,7 @@ Partial Class FrmIntances
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(108, 26)
         Me.Button2.TabIndex = 1
-        Me.Button2.Text = "Dashboard"
+        Me.Button2.Text = "New Tab"
         Me.Button2.UseVisualStyleBackColor = True
         '
         'MainTabs

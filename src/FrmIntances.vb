@@ -27,10 +27,6 @@ Public Class FrmIntances
         AddBrowsertoTab(channel)
     End Sub
 
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
-        FrmDashboard.Show()
-    End Sub
-
     Private Sub FrmIntances_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True

@@ -46,6 +46,7 @@ Partial Class FrmMain
     Friend WithEvents btnEmoji As LinkLabel
     Friend WithEvents btnReset As Button
     Friend WithEvents btnSave As Button
+    Friend WithEvents menuDashboard As ToolStripMenuItem
     Friend WithEvents chSetButtons As ColumnHeader
     Friend WithEvents chButtonType1 As ColumnHeader
     Friend WithEvents chButtonTitle1 As ColumnHeader
@@ -251,6 +252,7 @@ Partial Class FrmMain
         Me.LicenseTimer = New System.Windows.Forms.Timer(Me._components)
         Me.CefBrowser = New System.Windows.Forms.WebBrowser()
         Me.menuAccounts = New System.Windows.Forms.ToolStripMenuItem()
+        Me.menuDashboard = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem25 = New System.Windows.Forms.ToolStripSeparator()
         Me.Button17 = New System.Windows.Forms.Button()
         Me.Button18 = New System.Windows.Forms.Button()
@@ -623,7 +625,7 @@ Partial Class FrmMain
         '
         'menuTools
         '
-        Me.menuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuNumberFilter, Me.menuGroupGrabber, Me.ToolStripMenuItem25, Me.menuAccounts, Me.menuCreateNewProfile, Me.ToolStripMenuItem7, Me.menuNewAutoReplyRule, Me.menuSetAutoReply, Me.ToolStripMenuItem30, Me.menuSettings, Me.menuResetApplication})
+        Me.menuTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.menuNumberFilter, Me.menuGroupGrabber, Me.ToolStripMenuItem25, Me.menuAccounts, Me.menuDashboard, Me.menuCreateNewProfile, Me.ToolStripMenuItem7, Me.menuNewAutoReplyRule, Me.menuSetAutoReply, Me.ToolStripMenuItem30, Me.menuSettings, Me.menuResetApplication})
         Me.menuTools.Name = "menuTools"
         Me.menuTools.Size = New System.Drawing.Size(60, 20)
         Me.menuTools.Text = "&Tools"
@@ -650,6 +652,12 @@ Partial Class FrmMain
         Me.menuAccounts.Name = "menuAccounts"
         Me.menuAccounts.Size = New System.Drawing.Size(220, 22)
         Me.menuAccounts.Text = "Accounts"
+        '
+        'menuDashboard
+        '
+        Me.menuDashboard.Name = "menuDashboard"
+        Me.menuDashboard.Size = New System.Drawing.Size(220, 22)
+        Me.menuDashboard.Text = "Dashboard"
         '
         'menuCreateNewProfile
         '
@@ -2679,6 +2687,7 @@ Partial Class FrmMain
         AddHandler Me.btnOpenWhatsApp.Click, Sub() My.Forms.FrmBrowser.Show()
         AddHandler Me.menuCreateNewProfile.Click, Sub() FrmProfile.ShowDialog()
         AddHandler Me.menuAccounts.Click, Sub() FrmIntances.Show()
+        AddHandler Me.menuDashboard.Click, Sub() FrmDashboard.Show()
         AddHandler Me.menuCheckForUpdate.Click, AddressOf CheckForUpdates
         AddHandler Me.menuExit.Click, AddressOf ConfirmExit
         AddHandler Me.LicenseTimer.Tick, Sub() fetchLicense()

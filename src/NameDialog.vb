@@ -12,22 +12,27 @@ Public MustInherit Class NameDialog
     Friend BtnCancel As New Button
 
     Protected Sub New(caption As String, title As String)
-        Dim lblName As New Label With {.Text = caption, .AutoSize = True, .Location = New Point(12, 14)}
-        Names.SetBounds(12, 36, 300, 24)
-        BtnOk.Text = "OK"
-        BtnOk.SetBounds(156, 74, 75, 28)
-        BtnCancel.Text = "Cancel"
-        BtnCancel.SetBounds(237, 74, 75, 28)
+        Build(Me, caption, title, Names, BtnOk, BtnCancel)
         BtnCancel.DialogResult = DialogResult.Cancel
-        Controls.AddRange({lblName, Names, BtnOk, BtnCancel})
-        AcceptButton = BtnOk
-        CancelButton = BtnCancel
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
         StartPosition = FormStartPosition.CenterParent
-        ClientSize = New Size(324, 114)
-        Text = title
+    End Sub
+
+    ''' <summary>Lays out a name window: the caption over the name box, then OK and Cancel.</summary>
+    Friend Shared Sub Build(form As Form, caption As String, title As String, box As Control, ok As Button, cancel As Button)
+        Dim lblName As New Label With {.Text = caption, .AutoSize = True, .Location = New Point(12, 14)}
+        box.SetBounds(12, 36, 300, 24)
+        ok.Text = "OK"
+        ok.SetBounds(156, 74, 75, 28)
+        cancel.Text = "Cancel"
+        cancel.SetBounds(237, 74, 75, 28)
+        form.Controls.AddRange({lblName, box, ok, cancel})
+        form.AcceptButton = ok
+        form.CancelButton = cancel
+        form.FormBorderStyle = FormBorderStyle.FixedDialog
+        form.MaximizeBox = False
+        form.MinimizeBox = False
+        form.ClientSize = New Size(324, 114)
+        form.Text = title
     End Sub
 
     Protected MustOverride Function SavedNames() As List(Of String)

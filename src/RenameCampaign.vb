@@ -18,22 +18,9 @@ Public Class RenameCampaign
     End Sub
 
     Private Sub InitializeComponent()
-        Dim lblName As New Label With {.Text = "New name", .AutoSize = True, .Location = New Point(12, 14)}
-        TxtName.SetBounds(12, 36, 300, 24)
-        BtnOk.Text = "OK"
-        BtnOk.SetBounds(156, 74, 75, 28)
-        BtnCancel.Text = "Cancel"
-        BtnCancel.SetBounds(237, 74, 75, 28)
+        NameDialog.Build(Me, "New name", "Rename campaign", TxtName, BtnOk, BtnCancel)
         AddHandler BtnCancel.Click, Sub() Close()
-        Controls.AddRange({lblName, TxtName, BtnOk, BtnCancel})
-        AcceptButton = BtnOk
-        CancelButton = BtnCancel
-        FormBorderStyle = FormBorderStyle.FixedDialog
-        MaximizeBox = False
-        MinimizeBox = False
         StartPosition = FormStartPosition.CenterScreen
-        ClientSize = New Size(324, 114)
-        Text = "Rename campaign"
     End Sub
 
     Private Sub RenameCampaign_Load(sender As Object, e As EventArgs) Handles MyBase.Load
