@@ -16,12 +16,12 @@ Public Class FrmAddEngagerInstance
         NameTextBox.Text = "New Account Name"
     End Sub
     ''' <summary>
-    ''' Lowercase letters and spaces fail, so the preset text is rejected, while an empty name
-    ''' passes because the loop never runs.
+    ''' Lowercase letters and spaces fail, so the preset text is rejected, and so does an empty
+    ''' name.
     ''' </summary>
     Public Function IsValidName(ByVal Name As String) As Boolean
         Dim Chars = "()*&^%$#@!{}[]:;<>,.?|/1234567890QWERTYUIOPASDFGHJKLZXCVBNM"
-        Dim Test As Boolean = True
+        Dim Test As Boolean = Name <> ""
         For Each V As Char In Name
             If Not Chars.Contains(V) Then
                 Test = False

@@ -142,13 +142,13 @@ Public Class FrmCampaign
     End Function
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
         Try
-            ' importResults is emptied before the rows are read back, so the FetchData call below
-            ' redraws only what importResults holds afterwards.
-            importResults.Clear()
+            ' The target campaign is the one under the grid's current cell; with no current cell
+            ' this throws before anything is changed. importResults is emptied before the rows are
+            ' read back only when it is that campaign's own list, so the FetchData call below
+            ' redraws only what importResults holds afterwards, and a campaign opened here keeps
+            ' its contacts when they are saved to another one.
+            If importResults Is My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData Then importResults.Clear()
             For Each lvt In Me.listNumbers.Items
-                ' The target campaign is the one under the grid's current cell. With no current
-                ' cell this throws, the empty Catch ends the click, and nothing is saved, although
-                ' importResults is already cleared.
                 Dim all_Contacts = My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
                 Dim newWAC As New WhatsAppContact
                 newWAC.WhatsAppID = lvt.Tag
@@ -164,8 +164,8 @@ Public Class FrmCampaign
                 newWAC.Var7 = lvt.SubItems(8).Text
                 newWAC.Var8 = lvt.SubItems(9).Text
                 newWAC.Var9 = lvt.SubItems(10).Text
-                ' Every row needs all twelve subitems. A shorter row throws here, and rows not yet
-                ' appended are lost.
+                ' Every row needs all twelve subitems. A shorter row throws here, nothing is
+                ' written to the file, and the error is shown.
                 newWAC.Var10 = lvt.SubItems(11).Text
                 ' Each row is appended to the campaign's existing CampaignData. The whole campaign
                 ' list is then persisted once, after the loop.
@@ -176,6 +176,7 @@ Public Class FrmCampaign
             FetchData()
             MessageBox.Show(Localization.TranslateText("Saved to") + " " + My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignName)
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, Application.ProductName)
         End Try
     End Sub
 
@@ -234,10 +235,10 @@ Public Class FrmCampaign
 
     Private Sub btnImportSelected_Click(sender As Object, e As EventArgs) Handles btnImportSelected.Click
         Try
-            ' The main list is cleared even when nothing is checked. In that case the window stays
-            ' open and FrmMain is left empty.
-            My.Forms.FrmMain.listNumbers.Items.Clear()
+            ' The main list is replaced only when something is checked. Otherwise the window stays
+            ' open and FrmMain keeps its list.
             If Me.listNumbers.CheckedItems.Count > 0 Then
+                My.Forms.FrmMain.listNumbers.Items.Clear()
                 For Each lvt As ListViewItem In Me.listNumbers.Items
                     If lvt.Checked = True Then
                         ' Checked rows are cloned for the same single-owner reason as in Import
@@ -264,13 +265,14 @@ Public Class FrmCampaign
                 If campaignGroupsSave = True Then
                     For Each lvt In Me.listNumbers.CheckedItems
                         ' Each checked row becomes one line: name, number and the ten variables,
-                        ' joined with commas as they stand and ended by CRLF. For example, a row
-                        ' Ann, 123 with empty variables gives "Ann,123" followed by ten commas.
-                        str = str & lvt.Text & "," & lvt.SubItems(1).Text & "," & lvt.SubItems(2).Text & "," & lvt.SubItems(3).Text & "," & lvt.SubItems(4).Text & "," & lvt.SubItems(5).Text & "," & lvt.SubItems(6).Text & "," & lvt.SubItems(7).Text & "," & lvt.SubItems(8).Text & "," & lvt.SubItems(9).Text & "," & lvt.SubItems(10).Text & "," & lvt.SubItems(11).Text & vbCrLf
+                        ' joined with commas and ended by CRLF. For example, a row Ann, 123 with
+                        ' empty variables gives "Ann,123" followed by ten commas. A field with a
+                        ' comma, quote or line break is quoted (CsvField).
+                        str = str & CsvField(lvt.Text) & "," & CsvField(lvt.SubItems(1).Text) & "," & CsvField(lvt.SubItems(2).Text) & "," & CsvField(lvt.SubItems(3).Text) & "," & CsvField(lvt.SubItems(4).Text) & "," & CsvField(lvt.SubItems(5).Text) & "," & CsvField(lvt.SubItems(6).Text) & "," & CsvField(lvt.SubItems(7).Text) & "," & CsvField(lvt.SubItems(8).Text) & "," & CsvField(lvt.SubItems(9).Text) & "," & CsvField(lvt.SubItems(10).Text) & "," & CsvField(lvt.SubItems(11).Text) & vbCrLf
                     Next
                 Else
                     For Each lvt In Me.listNumbers.CheckedItems
-                        str = str & lvt.Text & "," & lvt.SubItems(1).Text & "," & lvt.SubItems(2).Text & "," & lvt.SubItems(3).Text & "," & lvt.SubItems(4).Text & "," & lvt.SubItems(5).Text & "," & lvt.SubItems(6).Text & "," & lvt.SubItems(7).Text & "," & lvt.SubItems(8).Text & "," & lvt.SubItems(9).Text & "," & lvt.SubItems(10).Text & "," & lvt.SubItems(11).Text & vbCrLf
+                        str = str & CsvField(lvt.Text) & "," & CsvField(lvt.SubItems(1).Text) & "," & CsvField(lvt.SubItems(2).Text) & "," & CsvField(lvt.SubItems(3).Text) & "," & CsvField(lvt.SubItems(4).Text) & "," & CsvField(lvt.SubItems(5).Text) & "," & CsvField(lvt.SubItems(6).Text) & "," & CsvField(lvt.SubItems(7).Text) & "," & CsvField(lvt.SubItems(8).Text) & "," & CsvField(lvt.SubItems(9).Text) & "," & CsvField(lvt.SubItems(10).Text) & "," & CsvField(lvt.SubItems(11).Text) & vbCrLf
                     Next
                 End If
 
@@ -285,6 +287,12 @@ Public Class FrmCampaign
 
         End If
     End Sub
+
+    ''' <summary>One CSV field: quoted, with its quotes doubled, when it holds a comma, a quote or a line break.</summary>
+    Private Shared Function CsvField(text As String) As String
+        If text.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return text
+        Return """" & text.Replace("""", """""") & """"
+    End Function
 
     Private Sub BtnManualImport_Click(sender As Object, e As EventArgs) Handles btnManualImport.Click
         Try

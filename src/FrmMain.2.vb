@@ -122,7 +122,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Despite the String return type, the result is a Boolean converted implicitly: True when
     ''' libphonenumber accepts the prefixed number, False when it does not. On a parse failure the
-    ''' error is written to the console and no explicit result is returned.
+    ''' error is written to the console and the number counts as invalid.
     ''' </summary>
     Public Function checkforinvalid(number As String) As String
         Dim phoneUtil As PhoneNumberUtil = PhoneNumberUtil.GetInstance()
@@ -132,6 +132,7 @@ Partial Public Class FrmMain
             Return True
         Catch ex As Exception
             Console.WriteLine(StringTable.GetString1476() & ex.ToString)
+            Return False
         End Try
     End Function
 
@@ -292,6 +293,7 @@ Partial Public Class FrmMain
                         Next
                         InsertCode = False
                     Else
+                        frminsertcode.Dispose()
                         Exit Sub
                     End If
                     frminsertcode.Dispose()
@@ -416,6 +418,7 @@ Partial Public Class FrmMain
             If frmabout.ShowDialog() = DialogResult.OK Then
                 FrmBulkSender.RefDate = frmabout.DatetoSend 'fix date
             Else
+                frmabout.Dispose()
                 Exit Sub
             End If
         End If
@@ -483,10 +486,9 @@ Partial Public Class FrmMain
         If MessageTextBox.Text.Trim() <> StringTable.GetString55() Then
             SaveFileDialog1.Filter = StringTable.GetString618()
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
-                Dim s As New StreamWriter(SaveFileDialog1.FileName)
-                s.Write(MessageTextBox.Text)
-                s.Close()
-                s.Dispose()
+                Using s As New StreamWriter(SaveFileDialog1.FileName)
+                    s.Write(MessageTextBox.Text)
+                End Using
             End If
         End If
     End Sub

@@ -21,9 +21,9 @@ Partial Public Class FrmMain
                 Try
                     ' Any failure while creating or writing the file falls to the Catch and is
                     ' shown to the user; nothing is retried.
-                    Dim sw = New StreamWriter(sfd.FileName)
-                    sw.Write(TxtLog.Text)
-                    sw.Close()
+                    Using sw = New StreamWriter(sfd.FileName)
+                        sw.Write(TxtLog.Text)
+                    End Using
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, ThemeColors.VersionLabel)
                 End Try

@@ -85,7 +85,9 @@ Public Class FrmReceived
     End Sub
 
     Private Sub FrmReceived_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Cancelling the close and hiding instead keeps the form usable for a later Show.
+        ' Cancelling the user's close and hiding instead keeps the form usable for a later Show;
+        ' an application exit or shutdown closes it.
+        If e.CloseReason <> CloseReason.UserClosing Then Exit Sub
         e.Cancel = True
         Me.Hide()
     End Sub

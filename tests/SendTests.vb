@@ -230,6 +230,30 @@ Public Class SendTests
     End Sub
 
     <Fact>
+    Public Sub EachSendAsksForTheCountryCodeWhileANumberIsUnparsable()
+        Ui.Reset()
+        StandIn(True)
+        Dim main = Ui.Main
+        Dim asked = ""
+        Ui.Run(Sub()
+                   AddContact(main, "Ana", "no number")
+                   main.MessageTextBox.Text = "Hello"
+               End Sub)
+        ' The first send takes a country code, the second keeps the numbers; both cancel the mode.
+        Ui.AnswerMessage(DialogResult.Yes)
+        Ui.Answer(Sub(f) CType(f, FrmInsertCountryCode).btnOK.PerformClick())
+        Ui.AnswerMessage(DialogResult.Cancel)
+        Ui.Run(Sub() main.btnSendNow.PerformClick())
+        Ui.AnswerMessageAndRead(Sub(text) asked = text)
+        Ui.AnswerMessage(DialogResult.Cancel)
+        Ui.Run(Sub() main.btnSendNow.PerformClick())
+        CleanUp(main)
+
+        Assert.Empty(Ui.Unanswered)
+        Assert.Equal(Hidden("GetString1479"), asked)
+    End Sub
+
+    <Fact>
     Public Sub StopLeavesTheRemainingContactsUnsent()
         Ui.Reset()
         Dim box = StandIn(True)

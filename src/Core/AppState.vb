@@ -141,6 +141,7 @@ Module AppState
             o.Write(m)
             o.Close()
         Catch n As Exception
+            Return StringTable.GetString55()
         End Try
 
         Return Path.GetTempPath + OutputFileName
@@ -154,7 +155,7 @@ Module AppState
     Public Function ReadMachineSetting() As String
         Dim m As String
         m = GetSetting(Application.ProductName, StringTable.GetString2075(), StringTable.GetString2076(), StringTable.GetString55())
-        Dim n As String = NetworkInterface.GetAllNetworkInterfaces()(1).GetPhysicalAddress().ToString()
+        Dim n As String = NetworkInterface.GetAllNetworkInterfaces().Skip(1).FirstOrDefault()?.GetPhysicalAddress().ToString()
         Return m
     End Function
 
