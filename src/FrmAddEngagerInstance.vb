@@ -1,10 +1,10 @@
 ''' <summary>
 ''' Prompts for an account name and accepts it only if every character is allowed and
-''' Core.AccountRegistry.AccountExists reports no match. M records whether OK succeeded, and the Closed handler
+''' Core.AccountRegistry.AccountExists reports no match. OkResult records whether OK succeeded, and the Closed handler
 ''' turns it into AccountName, so callers should read that field only after the dialog closes.
 ''' </summary>
 Public Class FrmAddEngagerInstance
-    Dim M As Integer
+    Dim OkResult As Integer
     Public AccountName As String
 
     Public Sub New()
@@ -12,7 +12,7 @@ Public Class FrmAddEngagerInstance
         InitializeComponent()
     End Sub
     Private Sub FrmAddEngagerInstance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        M = 0
+        OkResult = 0
         NameTextBox.Text = "New Account Name"
     End Sub
     ''' <summary>
@@ -21,16 +21,16 @@ Public Class FrmAddEngagerInstance
     ''' </summary>
     Public Function IsValidName(ByVal Name As String) As Boolean
         Dim Chars = "()*&^%$#@!{}[]:;<>,.?|/1234567890QWERTYUIOPASDFGHJKLZXCVBNM"
-        Dim Test As Boolean = Name <> ""
+        Dim IsValid As Boolean = Name <> ""
         For Each V As Char In Name
             If Not Chars.Contains(V) Then
-                Test = False
+                IsValid = False
             End If
         Next
-        Return Test
+        Return IsValid
     End Function
     Private Sub CancelButton_Click(sender As Object, e As EventArgs) Handles CancelButton.Click
-        M = 0
+        OkResult = 0
         Me.Close()
     End Sub
     Private Sub OkButton_Click(sender As Object, e As EventArgs) Handles OkButton.Click
@@ -45,14 +45,14 @@ Public Class FrmAddEngagerInstance
             NameTextBox.Focus()
             Exit Sub
         Else
-            M = 1
+            OkResult = 1
             Me.Close()
         End If
     End Sub
     Private Sub FrmAddEngagerInstance_Closed(sender As Object, e As EventArgs) Handles Me.Closed
         ' Any close without a successful OK, including the title-bar button, yields the default
         ' name.
-        If M = 0 Then
+        If OkResult = 0 Then
             AccountName = "New Account Name"
         Else
             AccountName = NameTextBox.Text

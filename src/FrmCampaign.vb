@@ -149,27 +149,27 @@ Public Class FrmCampaign
             ' its contacts when they are saved to another one.
             If importResults Is My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData Then importResults.Clear()
             For Each lvt In Me.listNumbers.Items
-                Dim all_Contacts = My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
-                Dim newWAC As New WhatsAppContact
-                newWAC.WhatsAppID = lvt.Tag
+                Dim campaignContacts = My.Forms.FrmMain.CampaignList(Me.gvCampaign.CurrentCell.RowIndex).CampaignData
+                Dim newContact As New WhatsAppContact
+                newContact.WhatsAppID = lvt.Tag
                 ' SubItems(0) is the item's own text, which is the name.
-                newWAC.WhatsAppName = lvt.SubItems(0).Text
-                newWAC.WhatsAppNumber = lvt.SubItems(1).Text
-                newWAC.Var1 = lvt.SubItems(2).Text
-                newWAC.Var2 = lvt.SubItems(3).Text
-                newWAC.Var3 = lvt.SubItems(4).Text
-                newWAC.Var4 = lvt.SubItems(5).Text
-                newWAC.Var5 = lvt.SubItems(6).Text
-                newWAC.Var6 = lvt.SubItems(7).Text
-                newWAC.Var7 = lvt.SubItems(8).Text
-                newWAC.Var8 = lvt.SubItems(9).Text
-                newWAC.Var9 = lvt.SubItems(10).Text
+                newContact.WhatsAppName = lvt.SubItems(0).Text
+                newContact.WhatsAppNumber = lvt.SubItems(1).Text
+                newContact.Var1 = lvt.SubItems(2).Text
+                newContact.Var2 = lvt.SubItems(3).Text
+                newContact.Var3 = lvt.SubItems(4).Text
+                newContact.Var4 = lvt.SubItems(5).Text
+                newContact.Var5 = lvt.SubItems(6).Text
+                newContact.Var6 = lvt.SubItems(7).Text
+                newContact.Var7 = lvt.SubItems(8).Text
+                newContact.Var8 = lvt.SubItems(9).Text
+                newContact.Var9 = lvt.SubItems(10).Text
                 ' Every row needs all twelve subitems. A shorter row throws here, nothing is
                 ' written to the file, and the error is shown.
-                newWAC.Var10 = lvt.SubItems(11).Text
+                newContact.Var10 = lvt.SubItems(11).Text
                 ' Each row is appended to the campaign's existing CampaignData. The whole campaign
                 ' list is then persisted once, after the loop.
-                all_Contacts.Add(newWAC)
+                campaignContacts.Add(newContact)
             Next
             My.Forms.FrmMain.saveCampaign()
             Me.listNumbers.Items.Clear()

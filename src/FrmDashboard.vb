@@ -25,7 +25,7 @@ Public Class FrmDashboard
         ' Seconds are the whole part of Rnd times max, plus min; for example, max 3, min 1 and Rnd
         ' 0.5 give Int(1.5)+1 = 2, so 2000 ms.
         RefreshTimer.Interval = CInt((Int(Rnd() * CSng(MaxDelayUpDown.Value)) + CSng(MinDelayUpDown.Value)) * 1000)
-        Call Core.AccountValidator.C()
+        Call Core.AccountValidator.RefreshDashboard()
     End Sub
 
     Private Sub ClearButton_Click(sender As Object, e As EventArgs) Handles ClearButton.Click

@@ -10,17 +10,17 @@ Partial Public Class FrmMain
     ''' text in the whole control, not only the highlighted span, and it throws ArgumentException
     ''' when nothing is selected because the search string is then empty.
     ''' </summary>
-    Private Sub ReplaceTextInSelectedTab(sender As Object, e As EventArgs)
+    Private Sub ReplaceSelectionWithSmileEmoji(sender As Object, e As EventArgs)
         For Each ctl As Object In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Replace(ctl.SelectedText, "🙂")
         Next
     End Sub
 
     ''' <summary>
-    ''' Works like ReplaceTextInSelectedTab with a different emoji. Identical selected text
+    ''' Works like ReplaceSelectionWithSmileEmoji with a different emoji. Identical selected text
     ''' elsewhere in the control is replaced as well.
     ''' </summary>
-    Private Sub ReplaceTextInSelectedTabAlt(sender As Object, e As EventArgs)
+    Private Sub ReplaceSelectionWithHeartEyesEmoji(sender As Object, e As EventArgs)
         For Each ctl As Object In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Replace(ctl.SelectedText, "😍")
         Next
@@ -31,64 +31,64 @@ Partial Public Class FrmMain
     ''' the emoji goes before it. The For Each cast to TextBox raises InvalidCastException if the
     ''' tab holds any other kind of control.
     ''' </summary>
-    Private Sub InsertFirstTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertFirstEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "😀")
         Next
     End Sub
 
     ''' <summary>
-    ''' Same caret insertion as InsertFirstTokenAtCaret with a different emoji.
+    ''' Same caret insertion as InsertFirstEmojiAtCaret with a different emoji.
     ''' </summary>
-    Private Sub InsertSecondTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertSecondEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "🙁")
         Next
     End Sub
 
     ''' <summary>
-    ''' Same caret insertion as InsertFirstTokenAtCaret with a different emoji.
+    ''' Same caret insertion as InsertFirstEmojiAtCaret with a different emoji.
     ''' </summary>
-    Private Sub InsertThirdTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertThirdEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "😎")
         Next
     End Sub
 
     ''' <summary>
-    ''' Same caret insertion as InsertFirstTokenAtCaret with a different emoji.
+    ''' Same caret insertion as InsertFirstEmojiAtCaret with a different emoji.
     ''' </summary>
-    Private Sub InsertFourthTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertFourthEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "😴")
         Next
     End Sub
 
     ''' <summary>
-    ''' Same caret insertion as InsertFirstTokenAtCaret with a different emoji.
+    ''' Same caret insertion as InsertFirstEmojiAtCaret with a different emoji.
     ''' </summary>
-    Private Sub InsertFifthTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertFifthEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "😂")
         Next
     End Sub
 
     ''' <summary>
-    ''' Same caret insertion as InsertFirstTokenAtCaret with a different emoji.
+    ''' Same caret insertion as InsertFirstEmojiAtCaret with a different emoji.
     ''' </summary>
-    Private Sub InsertSixthTokenAtCaret(sender As Object, e As EventArgs)
+    Private Sub InsertSixthEmojiAtCaret(sender As Object, e As EventArgs)
         For Each ctl As TextBox In TabMessages.SelectedTab.Controls
             ctl.Text = ctl.Text.Insert(ctl.SelectionStart, "🤑")
         Next
     End Sub
 
-    Private Sub ShowPrimaryDialog(sender As Object, e As EventArgs)
+    Private Sub ShowMessageTemplates(sender As Object, e As EventArgs)
         ' Shown modally through the form's default instance, so this window waits until the dialog
         ' closes; on OK the chosen template's message fills the message box.
         If FrmMessageTemplate.ShowDialog() = DialogResult.OK Then MessageTextBox.Text = FrmMessageTemplate.TxtMessage.Text
     End Sub
 
-    Private Sub ShowHostedControl(sender As Object, e As EventArgs)
+    Private Sub ShowManageNumbers(sender As Object, e As EventArgs)
         ' Shown modelessly through the default instance, so both windows stay usable at the same
         ' time.
         FrmManageNumbers.Show()
@@ -104,19 +104,19 @@ Partial Public Class FrmMain
         FrmMessageCampaign.WindowState = FormWindowState.Normal
     End Sub
 
-    Private Sub ShowPopupMenuAtMouse(sender As Object, e As MouseEventArgs)
+    Private Sub ShowImportsMenu(sender As Object, e As MouseEventArgs)
         ' e.Location is relative to the control that raised the mouse event, and the menu is
         ' placed at that point relative to ListNumbers.
         MnStrpImports.Show(ListNumbers, e.Location)
     End Sub
 
     Private Sub LoadTextFileIntoEditor(sender As Object, e As EventArgs)
-        Dim importcsv As New OpenFileDialog
-        importcsv.Filter = "Word|*.docx"
-        importcsv.Multiselect = False
-        If importcsv.ShowDialog() = DialogResult.OK Then
+        Dim openDialog As New OpenFileDialog
+        openDialog.Filter = "Word|*.docx"
+        openDialog.Multiselect = False
+        If openDialog.ShowDialog() = DialogResult.OK Then
             If Not IsNothing(MessageTextBox) Then
-                MessageTextBox.Text = File.ReadAllText(importcsv.FileName)
+                MessageTextBox.Text = File.ReadAllText(openDialog.FileName)
             End If
         End If
         ' Statistics runs whether or not a file was chosen, so the counters refresh even when the
@@ -126,45 +126,45 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Recomputes the number summary labels from ListNumbers. The total is the item count. Each
-    ''' row's Tag is turned into a string and checked for the RndStatus.Completed text, so every row
+    ''' row's Tag is turned into a string and checked for the RndStatus.GroupIdSuffix text, so every row
     ''' lands in exactly one of the two counters and together they equal the total. A row whose Tag
     ''' is Nothing throws here.
     ''' </summary>
     Sub Statistics()
         'Statistics
         LblTotalRow.Text = ListNumbers.Items.Count
-        Dim PendingMsgQty As Integer = 0
-        Dim CompletedMsgQty As Integer = 0
+        Dim GroupsCount As Integer = 0
+        Dim ContactsCount As Integer = 0
         For Each msgs As ListViewItem In ListNumbers.Items
-            If msgs.Tag.ToString.Contains(RndStatus.Completed) Then
-                PendingMsgQty += 1
+            If msgs.Tag.ToString.Contains(RndStatus.GroupIdSuffix) Then
+                GroupsCount += 1
             Else
-                CompletedMsgQty += 1
+                ContactsCount += 1
             End If
         Next
-        LblPendingMsgQty.Text = CompletedMsgQty
-        LblCompletedMsgQty.Text = PendingMsgQty
+        LblContactsCount.Text = ContactsCount
+        LblGroupsCount.Text = GroupsCount
     End Sub
 
     ''' <summary>
     ''' Adds the picked video files to ListAttachment. It shares its row layout and duplicate prompt
-    ''' with AddFilesKindTwo and AddFilesKindZero; only the media type and image index differ.
+    ''' with AddAudioFiles and AddDocumentFiles; only the media type and image index differ.
     ''' </summary>
-    Private Sub AddFilesKindOne(sender As Object, e As EventArgs)
-        Dim Vids As New OpenFileDialog
-        Vids.Filter = "Videos|*.mp4;*.mov;*.3gp"
-        Vids.Multiselect = True
-        If Vids.ShowDialog = DialogResult.OK Then
-            For Each Vid In Vids.FileNames
-                Dim FilesSizeInMb = GetFileSize(Vid)
+    Private Sub AddVideoFiles(sender As Object, e As EventArgs)
+        Dim FilesDialog As New OpenFileDialog
+        FilesDialog.Filter = "Videos|*.mp4;*.mov;*.3gp"
+        FilesDialog.Multiselect = True
+        If FilesDialog.ShowDialog = DialogResult.OK Then
+            For Each FilePath In FilesDialog.FileNames
+                Dim FilesSizeInMb = GetFileSize(FilePath)
                 ' OrElse short-circuits, so the size warning only appears when GetFileSize returns
                 ' more than 1. Any answer other than No keeps the file.
                 If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
                     Dim Lstitem As New ListViewItem
                     ' The full path goes in Tag, and HasDuplicateItem and LaunchSelectedItemFile
                     ' both rely on it. The visible text is only the part after the last backslash.
-                    Lstitem.Tag = Vid
-                    Lstitem.Text = Split(Vid, "\").Last
+                    Lstitem.Tag = FilePath
+                    Lstitem.Text = Split(FilePath, "\").Last
                     ' Twelve subitems follow in a fixed order: media type, blank, ToBeSent,
                     ' OneTimeChoice, two blanks, Pending, two blanks, Pending, two blanks. Code
                     ' that reads these rows by subitem index depends on this order.
@@ -224,20 +224,20 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Same flow as AddFilesKindOne, but for audio files, with media type Audio and image index 2.
+    ''' Same flow as AddVideoFiles, but for audio files, with media type Audio and image index 2.
     ''' </summary>
-    Private Sub AddFilesKindTwo(sender As Object, e As EventArgs)
-        Dim Vids As New OpenFileDialog
-        Vids.Filter = "Audio|*.mp3;*.ogg;*.opus"
-        Vids.Multiselect = True
-        If Vids.ShowDialog = DialogResult.OK Then
-            For Each Vid In Vids.FileNames
-                Dim FilesSizeInMb = GetFileSize(Vid)
+    Private Sub AddAudioFiles(sender As Object, e As EventArgs)
+        Dim FilesDialog As New OpenFileDialog
+        FilesDialog.Filter = "Audio|*.mp3;*.ogg;*.opus"
+        FilesDialog.Multiselect = True
+        If FilesDialog.ShowDialog = DialogResult.OK Then
+            For Each FilePath In FilesDialog.FileNames
+                Dim FilesSizeInMb = GetFileSize(FilePath)
                 If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
-                    Lstitem.Tag = Vid
-                    Lstitem.Text = Split(Vid, "\").Last
+                    Lstitem.Tag = FilePath
+                    Lstitem.Text = Split(FilePath, "\").Last
                     Lstitem.SubItems.Add(WTMediaType.Audio)
                     Lstitem.SubItems.Add("")
                     Lstitem.SubItems.Add(RndStatus.ToBeSent)
@@ -264,21 +264,21 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Same flow as AddFilesKindOne, but for PDF documents, with media type Document and image
+    ''' Same flow as AddVideoFiles, but for PDF documents, with media type Document and image
     ''' index 0.
     ''' </summary>
-    Private Sub AddFilesKindZero(sender As Object, e As EventArgs)
-        Dim Vids As New OpenFileDialog
-        Vids.Filter = "Document|*.pdf"
-        Vids.Multiselect = True
-        If Vids.ShowDialog = DialogResult.OK Then
-            For Each Vid In Vids.FileNames
-                Dim FilesSizeInMb = GetFileSize(Vid)
+    Private Sub AddDocumentFiles(sender As Object, e As EventArgs)
+        Dim FilesDialog As New OpenFileDialog
+        FilesDialog.Filter = "Document|*.pdf"
+        FilesDialog.Multiselect = True
+        If FilesDialog.ShowDialog = DialogResult.OK Then
+            For Each FilePath In FilesDialog.FileNames
+                Dim FilesSizeInMb = GetFileSize(FilePath)
                 If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
-                    Lstitem.Tag = Vid
-                    Lstitem.Text = Split(Vid, "\").Last
+                    Lstitem.Tag = FilePath
+                    Lstitem.Text = Split(FilePath, "\").Last
                     Lstitem.SubItems.Add(WTMediaType.Document)
                     Lstitem.SubItems.Add("")
                     Lstitem.SubItems.Add(RndStatus.ToBeSent)
@@ -346,21 +346,21 @@ Partial Public Class FrmMain
     Private Sub OpenReceivedMessageDetails(sender As Object, e As EventArgs)
         Try
             If LstChats.SelectedItems.Count > 0 AndAlso Not LstChats.SelectedItems(0).Text = "" Then
-                Dim objFrmRecevied As New FrmReceivedMessage
-                objFrmRecevied.LblContactName.Text = LstChats.SelectedItems(0).SubItems.Item(1).Text
-                objFrmRecevied.LblPhoneNumber.Text = Split(CStr(LstChats.SelectedItems(0).Tag), "@")(0)
-                objFrmRecevied.LblDate.Text = LstChats.SelectedItems(0).Text
-                objFrmRecevied.txtMessage.Text = LstChats.SelectedItems(0).SubItems.Item(2).Text
-                objFrmRecevied.WhatsAppID = CStr(LstChats.SelectedItems(0).Tag)
+                Dim objFrmReceived As New FrmReceivedMessage
+                objFrmReceived.LblContactName.Text = LstChats.SelectedItems(0).SubItems.Item(1).Text
+                objFrmReceived.LblPhoneNumber.Text = Split(CStr(LstChats.SelectedItems(0).Tag), "@")(0)
+                objFrmReceived.LblDate.Text = LstChats.SelectedItems(0).Text
+                objFrmReceived.txtMessage.Text = LstChats.SelectedItems(0).SubItems.Item(2).Text
+                objFrmReceived.WhatsAppID = CStr(LstChats.SelectedItems(0).Tag)
                 ' The window is shown modelessly, so several detail windows can be open at once.
-                objFrmRecevied.Show()
+                objFrmReceived.Show()
             End If
         Catch ex As Exception
             MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
         End Try
     End Sub
 
-    Private Sub ShowPopupMenuAtMouseAlt(sender As Object, e As MouseEventArgs)
+    Private Sub ShowExportReceivedMenu(sender As Object, e As MouseEventArgs)
         ExportReceivedContextMenuStrip.Show(LstChats, e.Location)
     End Sub
 
@@ -369,7 +369,7 @@ Partial Public Class FrmMain
     ''' "hello world" with start 6 and length 5, the first insert gives "hello _world". The second
     ''' goes at 6+5+1=12, where the +1 allows for the first underscore, giving "hello _world_".
     ''' </summary>
-    Private Sub WrapSelectionInTokens(sender As Object, e As EventArgs)
+    Private Sub WrapSelectionInUnderscores(sender As Object, e As EventArgs)
         ' Any runtime error inside the loop, such as a control that is not a TextBox, is skipped
         ' and execution carries on with the next statement.
         On Error Resume Next
@@ -383,7 +383,7 @@ Partial Public Class FrmMain
         Next
     End Sub
 
-    Private Sub ShowSecondaryDialog(sender As Object, e As EventArgs)
+    Private Sub ShowCustomButtonsDialog(sender As Object, e As EventArgs)
         fmCustuonButtons.ShowDialog()
     End Sub
 

@@ -53,7 +53,7 @@ Partial Class FrmMain
     ''' </summary>
     Friend WithEvents MainPanel As Panel
     ''' <summary>
-    ''' The emoji menu behind btnEmoji, shown at the mouse by ShowAtMousePosition.
+    ''' The emoji menu behind btnEmoji, shown at the mouse by ShowEmojiMenu.
     ''' </summary>
     Friend WithEvents CntxtMsg As ContextMenuStrip
 End Class

@@ -207,9 +207,9 @@ Partial Class FrmMain
         Me.ToolStripMenuItem20 = New System.Windows.Forms.ToolStripSeparator()
         Me.Panel17 = New System.Windows.Forms.Panel()
         Me.Panel18 = New System.Windows.Forms.Panel()
-        Me.LblCompletedMsgQty = New System.Windows.Forms.Label()
+        Me.LblGroupsCount = New System.Windows.Forms.Label()
         Me.lblGroups = New System.Windows.Forms.Label()
-        Me.LblPendingMsgQty = New System.Windows.Forms.Label()
+        Me.LblContactsCount = New System.Windows.Forms.Label()
         Me.lblContacts = New System.Windows.Forms.Label()
         Me.LblTotalRow = New System.Windows.Forms.Label()
         Me.lblTotal = New System.Windows.Forms.Label()
@@ -1096,7 +1096,7 @@ Partial Class FrmMain
         '
         'CntxtMsg
         '
-        Me.CntxtMsg.Items.AddRange(New System.Windows.Forms.ToolStripItem() {New System.Windows.Forms.ToolStripMenuItem("😀", Nothing, AddressOf InsertFirstTokenAtCaret), New System.Windows.Forms.ToolStripMenuItem("🙁", Nothing, AddressOf InsertSecondTokenAtCaret), New System.Windows.Forms.ToolStripMenuItem("😎", Nothing, AddressOf InsertThirdTokenAtCaret), New System.Windows.Forms.ToolStripMenuItem("😴", Nothing, AddressOf InsertFourthTokenAtCaret), New System.Windows.Forms.ToolStripMenuItem("😂", Nothing, AddressOf InsertFifthTokenAtCaret), New System.Windows.Forms.ToolStripMenuItem("🤑", Nothing, AddressOf InsertSixthTokenAtCaret), New System.Windows.Forms.ToolStripSeparator(), New System.Windows.Forms.ToolStripMenuItem("Selection to 🙂", Nothing, AddressOf ReplaceTextInSelectedTab), New System.Windows.Forms.ToolStripMenuItem("Selection to 😍", Nothing, AddressOf ReplaceTextInSelectedTabAlt)})
+        Me.CntxtMsg.Items.AddRange(New System.Windows.Forms.ToolStripItem() {New System.Windows.Forms.ToolStripMenuItem("😀", Nothing, AddressOf InsertFirstEmojiAtCaret), New System.Windows.Forms.ToolStripMenuItem("🙁", Nothing, AddressOf InsertSecondEmojiAtCaret), New System.Windows.Forms.ToolStripMenuItem("😎", Nothing, AddressOf InsertThirdEmojiAtCaret), New System.Windows.Forms.ToolStripMenuItem("😴", Nothing, AddressOf InsertFourthEmojiAtCaret), New System.Windows.Forms.ToolStripMenuItem("😂", Nothing, AddressOf InsertFifthEmojiAtCaret), New System.Windows.Forms.ToolStripMenuItem("🤑", Nothing, AddressOf InsertSixthEmojiAtCaret), New System.Windows.Forms.ToolStripSeparator(), New System.Windows.Forms.ToolStripMenuItem("Selection to 🙂", Nothing, AddressOf ReplaceSelectionWithSmileEmoji), New System.Windows.Forms.ToolStripMenuItem("Selection to 😍", Nothing, AddressOf ReplaceSelectionWithHeartEyesEmoji)})
         Me.CntxtMsg.Name = "CntxtMsg"
         Me.CntxtMsg.Size = New System.Drawing.Size(181, 214)
         '
@@ -1545,9 +1545,9 @@ Partial Class FrmMain
         Me.TableLayoutPanel6.Controls.Add(Me.lblTotal, 0, 0)
         Me.TableLayoutPanel6.Controls.Add(Me.LblTotalRow, 1, 0)
         Me.TableLayoutPanel6.Controls.Add(Me.lblContacts, 2, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.LblPendingMsgQty, 3, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.LblContactsCount, 3, 0)
         Me.TableLayoutPanel6.Controls.Add(Me.lblGroups, 4, 0)
-        Me.TableLayoutPanel6.Controls.Add(Me.LblCompletedMsgQty, 5, 0)
+        Me.TableLayoutPanel6.Controls.Add(Me.LblGroupsCount, 5, 0)
         Me.TableLayoutPanel6.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel6.Location = New System.Drawing.Point(0, 0)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
@@ -1590,17 +1590,17 @@ Partial Class FrmMain
         Me.lblContacts.TabIndex = 2
         Me.lblContacts.Text = "Contacts:"
         '
-        'LblPendingMsgQty
+        'LblContactsCount
         '
-        Me.LblPendingMsgQty.Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.LblPendingMsgQty.AutoSize = True
-        Me.LblPendingMsgQty.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.LblPendingMsgQty.Location = New System.Drawing.Point(183, 5)
-        Me.LblPendingMsgQty.Margin = New System.Windows.Forms.Padding(3, 0, 15, 0)
-        Me.LblPendingMsgQty.Name = "LblPendingMsgQty"
-        Me.LblPendingMsgQty.Size = New System.Drawing.Size(40, 13)
-        Me.LblPendingMsgQty.TabIndex = 3
-        Me.LblPendingMsgQty.Text = "0"
+        Me.LblContactsCount.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.LblContactsCount.AutoSize = True
+        Me.LblContactsCount.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.LblContactsCount.Location = New System.Drawing.Point(183, 5)
+        Me.LblContactsCount.Margin = New System.Windows.Forms.Padding(3, 0, 15, 0)
+        Me.LblContactsCount.Name = "LblContactsCount"
+        Me.LblContactsCount.Size = New System.Drawing.Size(40, 13)
+        Me.LblContactsCount.TabIndex = 3
+        Me.LblContactsCount.Text = "0"
         '
         'lblGroups
         '
@@ -1613,17 +1613,17 @@ Partial Class FrmMain
         Me.lblGroups.TabIndex = 4
         Me.lblGroups.Text = "Groups:"
         '
-        'LblCompletedMsgQty
+        'LblGroupsCount
         '
-        Me.LblCompletedMsgQty.Anchor = System.Windows.Forms.AnchorStyles.Left
-        Me.LblCompletedMsgQty.AutoSize = True
-        Me.LblCompletedMsgQty.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.LblCompletedMsgQty.Location = New System.Drawing.Point(303, 5)
-        Me.LblCompletedMsgQty.Margin = New System.Windows.Forms.Padding(3, 0, 15, 0)
-        Me.LblCompletedMsgQty.Name = "LblCompletedMsgQty"
-        Me.LblCompletedMsgQty.Size = New System.Drawing.Size(40, 13)
-        Me.LblCompletedMsgQty.TabIndex = 5
-        Me.LblCompletedMsgQty.Text = "0"
+        Me.LblGroupsCount.Anchor = System.Windows.Forms.AnchorStyles.Left
+        Me.LblGroupsCount.AutoSize = True
+        Me.LblGroupsCount.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.LblGroupsCount.Location = New System.Drawing.Point(303, 5)
+        Me.LblGroupsCount.Margin = New System.Windows.Forms.Padding(3, 0, 15, 0)
+        Me.LblGroupsCount.Name = "LblGroupsCount"
+        Me.LblGroupsCount.Size = New System.Drawing.Size(40, 13)
+        Me.LblGroupsCount.TabIndex = 5
+        Me.LblGroupsCount.Text = "0"
         '
         'TableLayoutPanel4
         '
@@ -2598,22 +2598,22 @@ Partial Class FrmMain
         AddHandler Me.menuExportNumbers.Click, AddressOf ExportContactsToFile
         AddHandler Me.cmClearList.Click, AddressOf ClearContactList
         AddHandler Me.menuClearNumbersList.Click, AddressOf ClearContactList
-        AddHandler Me.listNumbers.MouseUp, Sub(s As Object, e As System.Windows.Forms.MouseEventArgs) If e.Button = System.Windows.Forms.MouseButtons.Right Then ShowPopupMenuAtMouse(s, e)
+        AddHandler Me.listNumbers.MouseUp, Sub(s As Object, e As System.Windows.Forms.MouseEventArgs) If e.Button = System.Windows.Forms.MouseButtons.Right Then ShowImportsMenu(s, e)
         AddHandler Me.listNumbers.KeyDown, AddressOf DeleteSelectedItemsOnKey
         AddHandler Me.listAttachment.KeyDown, AddressOf DeleteSelectedItemsOnKey
         AddHandler Me.LstChats.KeyDown, AddressOf DeleteSelectedItemsOnKey
-        AddHandler Me.btnGroupGrabber.Click, AddressOf ShowPanelAndRefresh
-        AddHandler Me.menuGroupGrabber.Click, AddressOf ShowPanelAndRefresh
+        AddHandler Me.btnGroupGrabber.Click, AddressOf ShowGroupContactsAndRefresh
+        AddHandler Me.menuGroupGrabber.Click, AddressOf ShowGroupContactsAndRefresh
         '
         'Messages: tabs, formatting, emoji and placeholders
         '
         AddHandler Me.btnAddMessage.Click, AddressOf HandleAddTab
         AddHandler Me.btnDeleteMessage.Click, AddressOf RemoveTab
         AddHandler Me.btnBold.Click, AddressOf InsertOpenTag
-        AddHandler Me.BtnItalic.Click, AddressOf WrapSelectionInTokens
+        AddHandler Me.BtnItalic.Click, AddressOf WrapSelectionInUnderscores
         AddHandler Me.BtnStrike.Click, AddressOf InsertSeparatorTag
-        AddHandler Me.btnEmoji.MouseClick, AddressOf ShowAtMousePosition
-        AddHandler Me.btnInsert.MouseDown, AddressOf ShowContextMenu
+        AddHandler Me.btnEmoji.MouseClick, AddressOf ShowEmojiMenu
+        AddHandler Me.btnInsert.MouseDown, AddressOf ShowInsertMenu
         AddHandler Me.cmInsertFullName.Click, AddressOf InsertFirstPlaceholder
         AddHandler Me.cmInsertFirstName.Click, AddressOf InsertSecondPlaceholder
         AddHandler Me.cmInsertLastName.Click, Sub() InsertPlaceholderAtCaret(StringTable.CachedString880())
@@ -2629,23 +2629,23 @@ Partial Class FrmMain
         AddHandler Me.cmInsertVariable10.Click, Sub() InsertPlaceholderAtCaret(StringTable.CachedString890())
         AddHandler Me.cmInsertRandomTag.Click, Sub() InsertPlaceholderAtCaret(StringTable.CachedString891())
         AddHandler Me.cmInsertSpintax.Click, AddressOf InsertSpintaxFromDialog
-        AddHandler Me.menuSaveMessage.Click, AddressOf SaveLogToFile
+        AddHandler Me.menuSaveMessage.Click, AddressOf SaveMessageToFile
         AddHandler Me.menuImportMessage.Click, AddressOf LoadTextFileIntoEditor
         AddHandler Me.menuClearMessage.Click, AddressOf ClearCurrentText
-        AddHandler Me.Button1.Click, AddressOf ShowPrimaryDialog
+        AddHandler Me.Button1.Click, AddressOf ShowMessageTemplates
         AddHandler Me.btnSave.Click, Sub() FrmTemplateName.ShowDialog()
         '
         'Attachments
         '
         AddHandler Me.BtnImgBrowse.Click, Sub() Me.ContextMenuStripAttachFiles.Show(Me.BtnImgBrowse, New System.Drawing.Point(0, Me.BtnImgBrowse.Height))
         AddHandler Me.cmPhotos.Click, AddressOf AddAttachmentFiles
-        AddHandler Me.cmVideos.Click, AddressOf AddFilesKindOne
-        AddHandler Me.cmAudios.Click, AddressOf AddFilesKindTwo
-        AddHandler Me.cmPDF.Click, AddressOf AddFilesKindZero
-        AddHandler Me.cmDocuments.Click, AddressOf AddFilesKindZero
-        AddHandler Me.cmSetCaption.Click, AddressOf EditSelectedContact
-        AddHandler Me.listAttachment.DoubleClick, AddressOf EditSelectedContact
-        AddHandler Me.cmDeleteFile.Click, AddressOf RemoveSelectedItem
+        AddHandler Me.cmVideos.Click, AddressOf AddVideoFiles
+        AddHandler Me.cmAudios.Click, AddressOf AddAudioFiles
+        AddHandler Me.cmPDF.Click, AddressOf AddDocumentFiles
+        AddHandler Me.cmDocuments.Click, AddressOf AddDocumentFiles
+        AddHandler Me.cmSetCaption.Click, AddressOf EditAttachmentCaption
+        AddHandler Me.listAttachment.DoubleClick, AddressOf EditAttachmentCaption
+        AddHandler Me.cmDeleteFile.Click, AddressOf RemoveSelectedAttachment
         AddHandler Me.cmOpenFile.Click, AddressOf InvokeProcessOnSelected
         AddHandler Me.cmClearAttachmentList.Click, AddressOf ClearAttachmentsConfirmed
         '
@@ -2661,8 +2661,8 @@ Partial Class FrmMain
         '
         'Received messages
         '
-        AddHandler Me.Button17.MouseDown, AddressOf ShowContextMenu2
-        AddHandler Me.LstChats.MouseUp, Sub(s As Object, e As System.Windows.Forms.MouseEventArgs) If e.Button = System.Windows.Forms.MouseButtons.Right Then ShowPopupMenuAtMouseAlt(s, e)
+        AddHandler Me.Button17.MouseDown, AddressOf ShowReceivedMessageMenu
+        AddHandler Me.LstChats.MouseUp, Sub(s As Object, e As System.Windows.Forms.MouseEventArgs) If e.Button = System.Windows.Forms.MouseButtons.Right Then ShowExportReceivedMenu(s, e)
         AddHandler Me.LstChats.DoubleClick, AddressOf OpenReceivedMessageDetails
         AddHandler Me.cmExportReceivedMessage.Click, AddressOf ExportMessagesToCsv
         AddHandler Me.cmExportReceivedMessages.Click, AddressOf ExportMessagesToCsv
@@ -2680,8 +2680,8 @@ Partial Class FrmMain
         AddHandler Me.btnSendNow.Click, AddressOf StartBulkSend
         AddHandler Me.btnScheduleSend.Click, AddressOf StartBulkSend
         AddHandler Me.btnSaveCampaign.Click, Sub() FrmCampaignName.ShowDialog()
-        AddHandler Me.btnCampaigns.Click, AddressOf ShowControlF
-        AddHandler Me.menuSentCampaigns.Click, AddressOf ShowControlF
+        AddHandler Me.btnCampaigns.Click, AddressOf ShowCampaigns
+        AddHandler Me.menuSentCampaigns.Click, AddressOf ShowCampaigns
         AddHandler Me.btnReceivedMessage.Click, Sub() FrmReceived.Show()
         AddHandler Me.menuReceivedMessage.Click, Sub() FrmReceived.Show()
         AddHandler Me.btnOpenWhatsApp.Click, Sub() My.Forms.FrmBrowser.Show()

@@ -171,7 +171,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub DisableOnClick(sender As Object, e As EventArgs)
+    Private Sub DisableTimer1(sender As Object, e As EventArgs)
         Timer1.Enabled = False
     End Sub
 
@@ -297,8 +297,8 @@ Partial Public Class FrmMain
                 ' The Poster dialog is shown modally, and the load waits, only when both theme
                 ' colours and the reseller flag are on.
                 If ThemeSettings.UseThemeColors And bEnableReseller Then
-                    Dim TestForm As Poster = New Poster
-                    TestForm.ShowDialog()
+                    Dim PosterForm As Poster = New Poster
+                    PosterForm.ShowDialog()
                 End If
 
 
@@ -381,7 +381,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Declared as a Function but returns nothing; it is called for its side effects. FrmSetCaption
-    ''' has its own initButtons, which EditSelectedContact calls.
+    ''' has its own initButtons, which EditAttachmentCaption calls.
     ''' </summary>
     Function initButtons()
         ' The combos are cleared first so that repeated calls, for example after a language
@@ -431,7 +431,7 @@ Partial Public Class FrmMain
 
         ' Clearing the items reset the selection to -1, so each call gives the defaults 0, 1 and
         ' 2, one distinct option per combo. The same three indexes are the fallback in
-        ' EditSelectedContact.
+        ' EditAttachmentCaption.
         If Combo1.SelectedIndex = -1 Then Combo1.SelectedIndex = 0
         If Combo2.SelectedIndex = -1 Then Combo2.SelectedIndex = 1
         If Combo3.SelectedIndex = -1 Then Combo3.SelectedIndex = 2
@@ -480,18 +480,18 @@ Partial Public Class FrmMain
             ' at (40, 10) with the cursor at screen point (500, 300), the next move places the
             ' window at (460, 290), keeping the grabbed point under the cursor.
             _dragOffset = New System.Windows.Point(-e.X, -e.Y)
-            _isBusy = True
+            _isDragging = True
         End If
     End Sub
 
     ' Used for moving the form
     Private Sub HandleMouseMove(sender As Object, e As MouseEventArgs)
-        If _isBusy Then
+        If _isDragging Then
             ' MousePosition is in screen coordinates, so adding the negated offset gives the
             ' window's new top-left corner directly.
-            Dim lbeginPoint = MousePosition
-            lbeginPoint.Offset(CInt(_dragOffset.X), CInt(_dragOffset.Y))
-            Location = lbeginPoint
+            Dim newLocation = MousePosition
+            newLocation.Offset(CInt(_dragOffset.X), CInt(_dragOffset.Y))
+            Location = newLocation
 
         End If
     End Sub
@@ -501,7 +501,7 @@ Partial Public Class FrmMain
         If e.Button = MouseButtons.Left Then
             ' Only the left button ends the drag, matching the button that starts it in
             ' HandleMouseDown.
-            _isBusy = False
+            _isDragging = False
         End If
     End Sub
 
@@ -562,20 +562,20 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ShowPanelAndRefresh(sender As Object, e As EventArgs)
+    Private Sub ShowGroupContactsAndRefresh(sender As Object, e As EventArgs)
         My.Forms.FrmGroupContacts.Show()
         Statistics()
     End Sub
 
-    Private Sub ShowSecondaryPanel(sender As Object, e As EventArgs)
+    Private Sub ShowScheduler(sender As Object, e As EventArgs)
         My.Forms.FrmScheduler.Show()
     End Sub
 
-    Private Sub DisableActionButton(sender As Object, e As EventArgs)
+    Private Sub DisableTimerLcs(sender As Object, e As EventArgs)
         TimerLcs.Enabled = False
     End Sub
 
-    Private Sub EditSelectedContact(sender As Object, e As EventArgs)
+    Private Sub EditAttachmentCaption(sender As Object, e As EventArgs)
         Dim frm As New FrmSetCaption()
         ' Opens the editor only for a selected attachment row whose subitem 1 is one of the three
         ' media types; other rows are ignored without a message.
@@ -631,7 +631,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub RemoveSelectedItem(sender As Object, e As EventArgs)
+    Private Sub RemoveSelectedAttachment(sender As Object, e As EventArgs)
         If ListAttachment.Items.Count > 0 AndAlso ListAttachment.SelectedItems.Count > 0 AndAlso ListAttachment.SelectedItems(0).Text <> StringTable.GetString55() Then
             ' Only the first selected row is removed, even when several are selected.
             ListAttachment.Items.Remove(ListAttachment.SelectedItems(0))
@@ -665,11 +665,11 @@ Partial Public Class FrmMain
     Private Sub HandleNoOpClick(sender As Object, e As EventArgs)
     End Sub
 
-    Private Sub ShowAboutDialog(sender As Object, e As LinkLabelLinkClickedEventArgs)
+    Private Sub ShowVariablesMenu(sender As Object, e As LinkLabelLinkClickedEventArgs)
         ContextMenuStrip1.Show()
     End Sub
 
-    Private Sub ShowContextMenu(sender As Object, e As MouseEventArgs)
+    Private Sub ShowInsertMenu(sender As Object, e As MouseEventArgs)
         ' e.Location is relative to the control that raised the mouse event, and the menu is
         ' placed at that point relative to BtnInsert.
         ContextMenuInsert.Show(BtnInsert, e.Location)

@@ -50,7 +50,7 @@ Partial Public Class FrmMain
             ' as -1. Attachment starts as an empty list, so a template with no attachment rows
             ' still serializes an empty array rather than null.
             Dim _ClsMessageTemplateModel As New ClsMessageTemplateModel With {.Name = FrmTemplateName.cbx_template.Text, .Message = MessageTextBox.Text, .Setbutton = AddButtonCheckBox.Checked, .Type1 = Combo1.SelectedIndex, .Title1 = Title1TextBox.Text, .Value1 = Payload1TextBox.Text, .Type2 = Combo2.SelectedIndex, .Title2 = Title2TextBox.Text, .Value2 = Payload2TextBox.Text, .Type3 = Combo3.SelectedIndex, .Title3 = Title3TextBox.Text, .Value3 = Payload3TextBox.Text, .Attachment = New List(Of ClsAttachment)}
-            Dim atx As New List(Of ClsAttachment)
+            Dim attachments As New List(Of ClsAttachment)
             For Each item As ListViewItem In ListAttachment.Items
                 Dim _ClsAttachment As New ClsAttachment
                 _ClsAttachment.File = item.Tag.ToString()
@@ -63,17 +63,17 @@ Partial Public Class FrmMain
                 ' ShowButtons is True only when column 3 holds the frmdefault.line("57") text.
                 ' AddAttachmentFiles seeds that column with frmdefault.line("55").
                 _ClsAttachment.ShowButtons = If((item.SubItems.Item(3).Text = frmdefault.line("57")), True, False)
-                Dim btx As New List(Of ClsButtonModel)
+                Dim buttons As New List(Of ClsButtonModel)
                 ' All three button slots are always written, even when their columns still hold
                 ' the seeded defaults, so every saved attachment carries exactly three buttons.
-                btx.Add(New ClsButtonModel With {.type = item.SubItems.Item(4).Text, .title = item.SubItems.Item(5).Text, .payload = item.SubItems.Item(6).Text})
-                btx.Add(New ClsButtonModel With {.type = item.SubItems.Item(7).Text, .title = item.SubItems.Item(8).Text, .payload = item.SubItems.Item(9).Text})
-                btx.Add(New ClsButtonModel With {.type = item.SubItems.Item(10).Text, .title = item.SubItems.Item(11).Text, .payload = item.SubItems.Item(12).Text})
-                _ClsAttachment.Buttons = btx
-                atx.Add(_ClsAttachment)
+                buttons.Add(New ClsButtonModel With {.type = item.SubItems.Item(4).Text, .title = item.SubItems.Item(5).Text, .payload = item.SubItems.Item(6).Text})
+                buttons.Add(New ClsButtonModel With {.type = item.SubItems.Item(7).Text, .title = item.SubItems.Item(8).Text, .payload = item.SubItems.Item(9).Text})
+                buttons.Add(New ClsButtonModel With {.type = item.SubItems.Item(10).Text, .title = item.SubItems.Item(11).Text, .payload = item.SubItems.Item(12).Text})
+                _ClsAttachment.Buttons = buttons
+                attachments.Add(_ClsAttachment)
                 ' Each pass assigns the same growing list, so after the loop Attachment holds
                 ' every row in ListAttachment order.
-                _ClsMessageTemplateModel.Attachment = atx
+                _ClsMessageTemplateModel.Attachment = attachments
             Next
 
             _duplicateFound = checkTemplate()
@@ -192,32 +192,32 @@ Partial Public Class FrmMain
         IO.File.Delete(ClsSpecialDirectories.Getdata & frmdefault.line("283"))
         MsgBox(Localization.TranslateText(frmdefault.line("176")), MsgBoxStyle.Information, Application.ProductName)
     End Sub
-    Private Sub OpenSettingsDialog(sender As Object, e As EventArgs)
+    Private Sub ShowLeadDialog(sender As Object, e As EventArgs)
         ' These handlers open forms through their default instances. ShowDialog blocks until the
         ' form closes, while Show returns at once and leaves that form open alongside this one.
         FrmLead.ShowDialog()
     End Sub
 
 
-    Private Sub OpenDialogE(sender As Object, e As EventArgs)
+    Private Sub ShowTemplateDialog(sender As Object, e As EventArgs)
         FrmTemplate.ShowDialog()
     End Sub
 
-    Private Sub ShowControlF(sender As Object, e As EventArgs)
+    Private Sub ShowCampaigns(sender As Object, e As EventArgs)
         FrmCampaign.Show()
     End Sub
 
-    Private Sub ShowDialogV(sender As Object, e As EventArgs)
+    Private Sub ShowCampaignFilesDialog(sender As Object, e As EventArgs)
         FrmCampaignFiles.ShowDialog()
     End Sub
 
-    Private Sub ShowControlR(sender As Object, e As EventArgs)
+    Private Sub ShowAccount(sender As Object, e As EventArgs)
         FrmAccount.Show()
     End Sub
-    Private Sub ShowControlM(sender As Object, e As EventArgs)
+    Private Sub ShowSendMessage(sender As Object, e As EventArgs)
         FrmSendMessage.Show()
     End Sub
-    Private Sub ShowDialogL(sender As Object, e As EventArgs)
+    Private Sub ShowMultiPortalDialog(sender As Object, e As EventArgs)
         FrmMultiPortal.ShowDialog()
     End Sub
 
@@ -237,7 +237,7 @@ Partial Public Class FrmMain
 
 #Disable Warning IDE1006 ' Naming Styles
     <Obsolete>
-    Private Sub DisableFeatureButton(sender As Object, e As EventArgs)
+    Private Sub DisableAccountsMenu(sender As Object, e As EventArgs)
 #Enable Warning IDE1006 ' Naming Styles
         ' This turns off the multi-portal button for the rest of the session.
         menuAccounts.Enabled = False
@@ -247,17 +247,17 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub ShowControlS(sender As Object, e As EventArgs)
+    Private Sub ShowDownloads(sender As Object, e As EventArgs)
         Frm_Downloads.Show()
     End Sub
 
-    Private Sub ShowDialogX(sender As Object, e As EventArgs)
+    Private Sub ShowDownloadStatusDialog(sender As Object, e As EventArgs)
         Frm_Download_status.ShowDialog()
     End Sub
     Private Sub OnLinkLabelClicked(sender As Object, e As LinkLabelLinkClickedEventArgs)
 
     End Sub
-    Private Sub ShowMainWindow(sender As Object, e As EventArgs)
+    Private Sub ShowNewTimer(sender As Object, e As EventArgs)
 
         newTimer.Show()
     End Sub
@@ -271,7 +271,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub ShowAtMousePosition(sender As Object, e As MouseEventArgs)
+    Private Sub ShowEmojiMenu(sender As Object, e As MouseEventArgs)
         CntxtMsg.Show()
         ' The menu is shown first and then moved. MousePosition is in screen coordinates, so it
         ' lands at the cursor whatever control raised the event.
@@ -290,26 +290,26 @@ Partial Public Class FrmMain
 
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
 
-                Dim aaf As String
+                Dim exportText As String
 
-                aaf = frmdefault.line("131")
+                exportText = frmdefault.line("131")
 
 
                 For Each item As ListViewItem In ListNumbers.Items
                     ' Only the name (row text) and number (column 1) are exported. For example,
                     ' two rows give name1, frmdefault.line("93"), number1, frmdefault.line("184"),
                     ' then the same pattern for the second row, all in one string.
-                    aaf = aaf & item.Text & frmdefault.line("93") & item.SubItems(1).Text & frmdefault.line("184")
+                    exportText = exportText & item.Text & frmdefault.line("93") & item.SubItems(1).Text & frmdefault.line("184")
 
                 Next
 
                 ' Opening the writer by file name overwrites any existing file at that path.
-                Dim rdsw As New StreamWriter(SaveFileDialog1.FileName)
+                Dim exportWriter As New StreamWriter(SaveFileDialog1.FileName)
 
-                rdsw.Write(aaf)
+                exportWriter.Write(exportText)
 
-                rdsw.Close()
-                rdsw.Dispose()
+                exportWriter.Close()
+                exportWriter.Dispose()
 
             End If
 
@@ -352,7 +352,7 @@ Partial Public Class FrmMain
 
         frm.Dispose()
     End Sub
-    Private Sub ShowContextMenu2(sender As Object, e As MouseEventArgs)
+    Private Sub ShowReceivedMessageMenu(sender As Object, e As MouseEventArgs)
 
 
         ' e.Location is relative to the clicked control, which is why the menu is shown against
@@ -441,16 +441,16 @@ Partial Public Class FrmMain
 #Enable Warning IDE1006 ' Naming Styles
         ' Multiselect lets several files be added in one pass. Each file is then checked and added
         ' on its own.
-        Dim ofg = New OpenFileDialog With {.Filter = frmdefault.line("279"), .Multiselect = True}
+        Dim filesDialog = New OpenFileDialog With {.Filter = frmdefault.line("279"), .Multiselect = True}
 
 
-        If ofg.ShowDialog = DialogResult.OK Then
-            For Each oim As String In ofg.FileNames
+        If filesDialog.ShowDialog = DialogResult.OK Then
+            For Each filePath As String In filesDialog.FileNames
 
                 ' GetFileSize returns megabytes, so a file above 1,048,576 bytes asks for
                 ' confirmation, and answering No skips just that file. A missing file makes
                 ' FileInfo.Length throw, and nothing in this handler catches it.
-                If GetFileSize(oim) > 1 Then
+                If GetFileSize(filePath) > 1 Then
                     Dim res As MsgBoxResult = MsgBox(Localization.TranslateText(frmdefault.line("127")), MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, Application.ProductName)
 
 
@@ -461,14 +461,14 @@ Partial Public Class FrmMain
 
 
                 Dim itm = New ListViewItem
-                itm.Tag = oim
+                itm.Tag = filePath
 
                 ' The display name is the last piece after splitting the full path on
                 ' frmdefault.line("17"). The full path itself stays in Tag, and Templatesave reads
                 ' it back as File.
-                Dim isp = Split(oim, frmdefault.line("17"))
+                Dim pathParts = Split(filePath, frmdefault.line("17"))
 
-                itm.Text = isp(UBound(isp))
+                itm.Text = pathParts(UBound(pathParts))
                 ' These twelve sub-items define the column layout that Templatesave reads by
                 ' index, so adding or reordering them here breaks that mapping.
                 itm.SubItems.Add(frmdefault.line("121"))
@@ -499,7 +499,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 #Disable Warning IDE1006 ' Naming Styles
-    Private Sub ShowDialogQ(sender As Object, e As EventArgs)
+    Private Sub ShowTemplateDownloadDialog(sender As Object, e As EventArgs)
 #Enable Warning IDE1006 ' Naming Styles
 
         FrmTemplateDownload.ShowDialog()

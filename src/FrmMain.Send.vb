@@ -15,7 +15,7 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     Public resellerMainicon As Icon = Core.ImageResources.LordaNia
-    Dim _isBusy As Boolean = False
+    Dim _isDragging As Boolean = False
     Public InsertCode As Boolean = True
     Public GroupImport As Boolean = False
     Dim _duplicateFound As Boolean = False
@@ -79,17 +79,17 @@ Partial Public Class FrmMain
     Public Function fixnumber(number As String, countrycode As String) As String
         Dim phoneUtil As PhoneNumberUtil = PhoneNumberUtil.GetInstance()
         Try
-            Dim isInvalidNumber As Boolean = False
-            Dim defaultcoo = number
+            Dim isValidNumber As Boolean = False
+            Dim fixednumber = number
 
             ' A parse failure on the bare number is swallowed, which leaves the flag False, so the
             ' number is treated as needing the country code.
             Try
-                isInvalidNumber = phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & number, StringTable.GetString55()))
+                isValidNumber = phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & number, StringTable.GetString55()))
             Catch ex As Exception
             End Try
 
-            If Not isInvalidNumber Then
+            If Not isValidNumber Then
                 ' The '9'-inserted form is used only for this validity test. When the test passes,
                 ' the value kept is the plain country code plus number, and the '9' is added later
                 ' by the ElseIf branch below.
@@ -99,19 +99,19 @@ Partial Public Class FrmMain
                 End If
                 ' If this Parse throws, control jumps to the outer Catch and the original number
                 ' is returned without the length adjustments below.
-                If phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & newnumber, StringTable.GetString55())) Then defaultcoo = countrycode & number
+                If phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & newnumber, StringTable.GetString55())) Then fixednumber = countrycode & number
             End If
 
             ' Applied after validation whatever its outcome: a 10-character value gets the
             ' GetString1475 code prefixed. A 12-character value under the GetString1474 code gets
             ' '9' inserted after its first four characters, for example "ABCDEFGHIJKL" becomes
             ' "ABCD9EFGHIJKL".
-            If defaultcoo.Length = 10 And countrycode = StringTable.GetString1475() Then
-                defaultcoo = countrycode & number
-            ElseIf countrycode = StringTable.GetString1474() And defaultcoo.StartsWith(StringTable.GetString1474()) And defaultcoo.Length = 12 Then
-                defaultcoo = defaultcoo.Insert(4, "9") '9th
+            If fixednumber.Length = 10 And countrycode = StringTable.GetString1475() Then
+                fixednumber = countrycode & number
+            ElseIf countrycode = StringTable.GetString1474() And fixednumber.StartsWith(StringTable.GetString1474()) And fixednumber.Length = 12 Then
+                fixednumber = fixednumber.Insert(4, "9") '9th
             End If
-            Return defaultcoo
+            Return fixednumber
 
         Catch ex As Exception
             Return number
@@ -124,11 +124,11 @@ Partial Public Class FrmMain
     ''' libphonenumber accepts the prefixed number, False when it does not. On a parse failure the
     ''' error is written to the console and the number counts as invalid.
     ''' </summary>
-    Public Function checkforinvalid(number As String) As String
+    Public Function checkvalidnumber(number As String) As String
         Dim phoneUtil As PhoneNumberUtil = PhoneNumberUtil.GetInstance()
         Try
-            Dim isInvalidNumber As Boolean = phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & number, StringTable.GetString55()))
-            If Not isInvalidNumber Then Return False
+            Dim isValidNumber As Boolean = phoneUtil.IsValidNumber(phoneUtil.Parse(StringTable.GetString1473() & number, StringTable.GetString55()))
+            If Not isValidNumber Then Return False
             Return True
         Catch ex As Exception
             Console.WriteLine(StringTable.GetString1476() & ex.ToString)
@@ -263,7 +263,7 @@ Partial Public Class FrmMain
                 ' every number passes. Group imports skip this scan and keep the previous flag.
                 For Each item In ListNumbers.Items
 
-                    If checkforinvalid(item.SubItems(1).Text) = False Then
+                    If checkvalidnumber(item.SubItems(1).Text) = False Then
                         InsertCode = True
                         Exit For
                     Else
@@ -388,41 +388,41 @@ Partial Public Class FrmMain
 
         Dim AttachmentList As New List(Of AttachmentModel)
         For Each i In ListAttachment.Items
-            Dim Buttonsu As Boolean
+            Dim WithButtons As Boolean
             ' Attachment row columns: Tag holds the full path, 1 the category, 2 the caption, and
             ' 3 the show-buttons marker compared against GetString497. Columns 4 to 12 hold three
             ' type/title/payload triples, so each row must reach index 12 by the time sending
             ' starts.
             Dim ccaption = CType(i, ListViewItem).SubItems(2).Text
             If CType(i, ListViewItem).SubItems(3).Text = StringTable.GetString497() Then
-                Buttonsu = True
+                WithButtons = True
             Else
-                Buttonsu = False
+                WithButtons = False
             End If
 
-            Dim ButtonListo As List(Of ClsButtonModel) = New List(Of ClsButtonModel)
-            ButtonListo.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(4).Text, .title = CType(i, ListViewItem).SubItems(5).Text, .payload = CType(i, ListViewItem).SubItems(6).Text})
-            ButtonListo.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(7).Text, .title = CType(i, ListViewItem).SubItems(8).Text, .payload = CType(i, ListViewItem).SubItems(9).Text})
-            ButtonListo.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(10).Text, .title = CType(i, ListViewItem).SubItems(11).Text, .payload = CType(i, ListViewItem).SubItems(12).Text})
+            Dim AttachmentButtons As List(Of ClsButtonModel) = New List(Of ClsButtonModel)
+            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(4).Text, .title = CType(i, ListViewItem).SubItems(5).Text, .payload = CType(i, ListViewItem).SubItems(6).Text})
+            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(7).Text, .title = CType(i, ListViewItem).SubItems(8).Text, .payload = CType(i, ListViewItem).SubItems(9).Text})
+            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(10).Text, .title = CType(i, ListViewItem).SubItems(11).Text, .payload = CType(i, ListViewItem).SubItems(12).Text})
 
-            AttachmentList.Add(New AttachmentModel With {.FileName = CType(i, ListViewItem).Tag, .Type = CType(i, ListViewItem).SubItems(1).Text, .Caption = ccaption, .Buttons = ButtonListo, .ShowButtons = Buttonsu})
+            AttachmentList.Add(New AttachmentModel With {.FileName = CType(i, ListViewItem).Tag, .Type = CType(i, ListViewItem).SubItems(1).Text, .Caption = ccaption, .Buttons = AttachmentButtons, .ShowButtons = WithButtons})
 
         Next
 
-        Dim frmabout As New FrmSendingMode()
+        Dim frmsendingmode As New FrmSendingMode()
         ' The schedule dialog appears only when the triggering control's Name equals
         ' GetString1482, using late binding on sender. There, cancelling aborts the send; other
         ' senders send now.
         FrmBulkSender.RefDate = Now
         If sender.Name = StringTable.GetString1482() Then
-            If frmabout.ShowDialog() = DialogResult.OK Then
-                FrmBulkSender.RefDate = frmabout.DatetoSend 'fix date
+            If frmsendingmode.ShowDialog() = DialogResult.OK Then
+                FrmBulkSender.RefDate = frmsendingmode.DatetoSend 'fix date
             Else
-                frmabout.Dispose()
+                frmsendingmode.Dispose()
                 Exit Sub
             End If
         End If
-        frmabout.Dispose()
+        frmsendingmode.Dispose()
 
 
         ' These lists are assigned before the delivery-mode dialog. If that dialog is cancelled,
@@ -482,7 +482,7 @@ Partial Public Class FrmMain
     ''' Saves MessageTextBox, not TxtLog, and only when its trimmed text differs from GetString55.
     ''' StreamWriter overwrites an existing file and writes UTF-8.
     ''' </summary>
-    Private Sub SaveLogToFile(sender As Object, e As EventArgs)
+    Private Sub SaveMessageToFile(sender As Object, e As EventArgs)
         If MessageTextBox.Text.Trim() <> StringTable.GetString55() Then
             SaveFileDialog1.Filter = StringTable.GetString618()
             If SaveFileDialog1.ShowDialog() = DialogResult.OK Then
@@ -527,11 +527,11 @@ Partial Public Class FrmMain
     ''' display text, the category in column 1 and GetString55 as the caption in column 2.
     ''' </summary>
     Private Sub OpenFilesForImport()
-        Dim CsvFileDialog As New OpenFileDialog
-        CsvFileDialog.Multiselect = True
-        CsvFileDialog.Filter = StringTable.GetString1487()
-        If CsvFileDialog.ShowDialog() = DialogResult.OK Then
-            For Each o In CsvFileDialog.FileNames
+        Dim FilesDialog As New OpenFileDialog
+        FilesDialog.Multiselect = True
+        FilesDialog.Filter = StringTable.GetString1487()
+        If FilesDialog.ShowDialog() = DialogResult.OK Then
+            For Each o In FilesDialog.FileNames
                 Dim listmultimediarow As New ListViewItem
                 listmultimediarow.Tag = o
                 listmultimediarow.Text = GetLastDelimitedPart(o)
@@ -588,8 +588,8 @@ Partial Public Class FrmMain
     ''' When there is no separator, the whole input comes back.
     ''' </summary>
     Private Function GetLastDelimitedPart(path As String) As String
-        Dim replaceme() = Split(path, StringTable.GetString509(), -1, CompareMethod.Binary)
-        Return replaceme(UBound(replaceme))
+        Dim parts() = Split(path, StringTable.GetString509(), -1, CompareMethod.Binary)
+        Return parts(UBound(parts))
     End Function
 
     ''' <summary>
@@ -598,8 +598,8 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Function GetLastSegment(FL As String) As String
         Try
-            Dim replaceme() = Split(FL, StringTable.GetString662(), -1, CompareMethod.Binary)
-            Return replaceme(UBound(replaceme))
+            Dim parts() = Split(FL, StringTable.GetString662(), -1, CompareMethod.Binary)
+            Return parts(UBound(parts))
         Catch ex As Exception
             Return StringTable.GetString55()
         End Try

@@ -4,7 +4,7 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Class-level Dim fields are Private and start at their type defaults: 0 for _retryCount and
-    ''' False for _isBusy and _duplicateFound. Nothing in these declarations resets them between
+    ''' False for _isDragging and _duplicateFound. Nothing in these declarations resets them between
     ''' operations, so any code that counts retries must set _retryCount back to 0 itself.
     ''' </summary>
     Dim _retryCount As Integer
@@ -208,9 +208,9 @@ Partial Public Class FrmMain
     Friend WithEvents ToolStripMenuItem20 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Panel17 As System.Windows.Forms.Panel
     Friend WithEvents Panel18 As System.Windows.Forms.Panel
-    Friend WithEvents LblCompletedMsgQty As System.Windows.Forms.Label
+    Friend WithEvents LblGroupsCount As System.Windows.Forms.Label
     Friend WithEvents lblGroups As System.Windows.Forms.Label
-    Friend WithEvents LblPendingMsgQty As System.Windows.Forms.Label
+    Friend WithEvents LblContactsCount As System.Windows.Forms.Label
     Friend WithEvents lblContacts As System.Windows.Forms.Label
     Friend WithEvents LblTotalRow As System.Windows.Forms.Label
     Friend WithEvents lblTotal As System.Windows.Forms.Label

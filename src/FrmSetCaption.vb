@@ -216,7 +216,7 @@ Public Class FrmSetCaption
         AddButtonsCheck.Text = Localization.TranslateText(StringTable.AddButtonsCaption())
     End Sub
 
-    Private Sub CreateFolder_Click(sender As Object, e As EventArgs) Handles BtnHelp.Click
+    Private Sub BtnHelp_Click(sender As Object, e As EventArgs) Handles BtnHelp.Click
         ' Process.Start hands the EmojiLink string to the shell, which opens it with the default
         ' handler for that kind of target.
         Process.Start(StringTable.EmojiLink())
@@ -268,7 +268,7 @@ Public Class FrmSetCaption
         TxtCaption.Text = TxtCaption.Text.Insert(TxtCaption.SelectionStart, StringTable.CachedString891())
     End Sub
 
-    Private Sub FrmSetMessageTemplate_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub FrmSetCaption_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' Raised whenever the dialog ends, so the main panel is made visible again.
         FrmMain.MainPanel.Visible = True
     End Sub

@@ -2,7 +2,7 @@ Imports App.Resources
 
 ''' <summary>
 ''' The media type of an attachment row. Video and document rows take a caption, so they carry the
-''' types that EditSelectedContact accepts.
+''' types that EditAttachmentCaption accepts.
 ''' </summary>
 Public Module WTMediaType
     Public ReadOnly Video As String = StringTable.MediaType2

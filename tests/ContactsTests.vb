@@ -17,7 +17,7 @@ Public Class ContactsTests
     End Function
 
     Private Shared Function Counts(main As FrmMain) As String
-        Return Ui.Run(Function() main.LblTotalRow.Text & "/" & main.LblPendingMsgQty.Text & "/" & main.LblCompletedMsgQty.Text)
+        Return Ui.Run(Function() main.LblTotalRow.Text & "/" & main.LblContactsCount.Text & "/" & main.LblGroupsCount.Text)
     End Function
 
     ''' <summary>Puts rows straight into the list (name, number, id) and counts them.</summary>

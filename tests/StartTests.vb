@@ -18,8 +18,8 @@ Public Class StartTests
         Ui.Run(Sub()
                    Assert.True(main.Visible)
                    Assert.Equal("0", main.LblTotalRow.Text)
-                   Assert.Equal("0", main.LblPendingMsgQty.Text)
-                   Assert.Equal("0", main.LblCompletedMsgQty.Text)
+                   Assert.Equal("0", main.LblContactsCount.Text)
+                   Assert.Equal("0", main.LblGroupsCount.Text)
                    Assert.Equal(3, main.Combo1.Items.Count)
                End Sub)
     End Sub

@@ -33,7 +33,7 @@ Public Class WhatsAppTests
                    Dim rows = main.ListNumbers.Items.Cast(Of ListViewItem).ToList()
                    Assert.Equal({"Ann|15550000002|15550000002@c.us", "Bob|15550000003|15550000003@c.us", "Team|120363000000000001@g.us|120363000000000001@g.us", "Family|120363000000000002@g.us|120363000000000002@g.us"},
                                 rows.Select(Function(r) r.Text & "|" & r.SubItems(1).Text & "|" & CStr(r.Tag)))
-                   Assert.Equal({"4", "2", "2"}, {main.LblTotalRow.Text, main.LblPendingMsgQty.Text, main.LblCompletedMsgQty.Text})
+                   Assert.Equal({"4", "2", "2"}, {main.LblTotalRow.Text, main.LblContactsCount.Text, main.LblGroupsCount.Text})
                    main.ListNumbers.Items.Clear()
                    main.Statistics()
                End Sub)

@@ -9,7 +9,7 @@ Module AccountValidator
     ''' Refreshes the dashboard: one row an account of AccountRegistry.Channels, with its name, its
     ''' number and whether it is logged in.
     ''' </summary>
-    Public Sub C()
+    Public Sub RefreshDashboard()
         Dim list = My.Forms.FrmDashboard.AccountsListView
         list.Items.Clear()
         For Each channel In AccountRegistry.Channels
