@@ -159,7 +159,7 @@ Partial Public Class FrmMain
                 Dim FilesSizeInMb = GetFileSize(FilePath)
                 ' OrElse short-circuits, so the size warning only appears when GetFileSize returns
                 ' more than 1. Any answer other than No keeps the file.
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
                     Dim Lstitem As New ListViewItem
                     ' The full path goes in Tag, and HasDuplicateItem and LaunchSelectedItemFile
                     ' both rely on it. The visible text is only the part after the last backslash.
@@ -184,7 +184,7 @@ Partial Public Class FrmMain
                     ' A duplicate is still added if the user answers Yes, so ListAttachment can
                     ' hold the same path more than once.
                     If HasDuplicateItem(Lstitem) Then
-                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) = vbYes Then
+                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Application.ProductName) = vbYes Then
                             ListAttachment.Items.Add(Lstitem)
                         End If
                     Else
@@ -233,7 +233,7 @@ Partial Public Class FrmMain
         If FilesDialog.ShowDialog = DialogResult.OK Then
             For Each FilePath In FilesDialog.FileNames
                 Dim FilesSizeInMb = GetFileSize(FilePath)
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
                     Lstitem.Tag = FilePath
@@ -252,7 +252,7 @@ Partial Public Class FrmMain
                     Lstitem.SubItems.Add("")
                     Lstitem.ImageIndex = 2
                     If HasDuplicateItem(Lstitem) Then
-                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) = vbYes Then
+                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Application.ProductName) = vbYes Then
                             ListAttachment.Items.Add(Lstitem)
                         End If
                     Else
@@ -274,7 +274,7 @@ Partial Public Class FrmMain
         If FilesDialog.ShowDialog = DialogResult.OK Then
             For Each FilePath In FilesDialog.FileNames
                 Dim FilesSizeInMb = GetFileSize(FilePath)
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), CType(MsgBoxStyle.Critical + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
                     Lstitem.Tag = FilePath
@@ -293,7 +293,7 @@ Partial Public Class FrmMain
                     Lstitem.SubItems.Add("")
                     Lstitem.ImageIndex = 0
                     If HasDuplicateItem(Lstitem) Then
-                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), CType(MsgBoxStyle.Question + MsgBoxStyle.YesNo, MsgBoxStyle), Application.ProductName) = vbYes Then
+                        If MsgBox(Localization.TranslateText(ReplaceVariableAttributes.DuplicateDetectedContinue), MsgBoxStyle.Question + MsgBoxStyle.YesNo, Application.ProductName) = vbYes Then
                             ListAttachment.Items.Add(Lstitem)
                         End If
                     Else
@@ -356,7 +356,7 @@ Partial Public Class FrmMain
                 objFrmReceived.Show()
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Application.ProductName)
         End Try
     End Sub
 
@@ -428,7 +428,7 @@ Partial Public Class FrmMain
             Dim serializeobj = Newtonsoft.Json.JsonConvert.SerializeObject(_rules)
             System.IO.File.WriteAllText(ClsSpecialDirectories.Getdata & RuleOptionsSavePath, serializeobj)
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Application.ProductName)
         End Try
     End Sub
 
@@ -469,7 +469,7 @@ Partial Public Class FrmMain
                 End If
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Application.ProductName)
         End Try
     End Sub
 
@@ -487,7 +487,7 @@ Partial Public Class FrmMain
                 Next
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Application.ProductName)
         End Try
     End Sub
 
@@ -504,7 +504,7 @@ Partial Public Class FrmMain
                 Next
             End If
         Catch ex As Exception
-            MsgBox(ex.Message, CType(MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, MsgBoxStyle), Application.ProductName)
+            MsgBox(ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, Application.ProductName)
         End Try
     End Sub
 End Class

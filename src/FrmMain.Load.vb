@@ -227,8 +227,7 @@ Partial Public Class FrmMain
                     bDarkMode = True
                     ThemeColors.SetCustomThemeFlag(bDarkMode)
                 End If
-                Dim themeTarget As Control = Me
-                ThemeColors.ApplyTheme(themeTarget)
+                ThemeColors.ApplyTheme(Me)
 
                 ' DirectCast requires each reseller value to be a String; a value of another type
                 ' throws, and the whole reseller block ends in the Catch below.

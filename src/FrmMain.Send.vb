@@ -306,9 +306,8 @@ Partial Public Class FrmMain
         End If
 
         Dim allcontacts As New List(Of DestinationModel)
-        For Each i In ListNumbers.Items
-            Dim listi As ListViewItem = i
-            Dim FullnameWithEmoji As String = CType(listi.Text, String)
+        For Each listi As ListViewItem In ListNumbers.Items
+            Dim FullnameWithEmoji As String = listi.Text
             Dim FirstNameWithEmoji As String
             Dim LastNameWithEmoji As String
 
@@ -387,25 +386,24 @@ Partial Public Class FrmMain
 
 
         Dim AttachmentList As New List(Of AttachmentModel)
-        For Each i In ListAttachment.Items
+        For Each i As ListViewItem In ListAttachment.Items
             Dim WithButtons As Boolean
             ' Attachment row columns: Tag holds the full path, 1 the category, 2 the caption, and
             ' 3 the show-buttons marker compared against GetString497. Columns 4 to 12 hold three
             ' type/title/payload triples, so each row must reach index 12 by the time sending
             ' starts.
-            Dim ccaption = CType(i, ListViewItem).SubItems(2).Text
-            If CType(i, ListViewItem).SubItems(3).Text = StringTable.GetString497() Then
+            If i.SubItems(3).Text = StringTable.GetString497() Then
                 WithButtons = True
             Else
                 WithButtons = False
             End If
 
             Dim AttachmentButtons As List(Of ClsButtonModel) = New List(Of ClsButtonModel)
-            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(4).Text, .title = CType(i, ListViewItem).SubItems(5).Text, .payload = CType(i, ListViewItem).SubItems(6).Text})
-            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(7).Text, .title = CType(i, ListViewItem).SubItems(8).Text, .payload = CType(i, ListViewItem).SubItems(9).Text})
-            AttachmentButtons.Add(New ClsButtonModel With {.type = CType(i, ListViewItem).SubItems(10).Text, .title = CType(i, ListViewItem).SubItems(11).Text, .payload = CType(i, ListViewItem).SubItems(12).Text})
+            AttachmentButtons.Add(New ClsButtonModel With {.type = i.SubItems(4).Text, .title = i.SubItems(5).Text, .payload = i.SubItems(6).Text})
+            AttachmentButtons.Add(New ClsButtonModel With {.type = i.SubItems(7).Text, .title = i.SubItems(8).Text, .payload = i.SubItems(9).Text})
+            AttachmentButtons.Add(New ClsButtonModel With {.type = i.SubItems(10).Text, .title = i.SubItems(11).Text, .payload = i.SubItems(12).Text})
 
-            AttachmentList.Add(New AttachmentModel With {.FileName = CType(i, ListViewItem).Tag, .Type = CType(i, ListViewItem).SubItems(1).Text, .Caption = ccaption, .Buttons = AttachmentButtons, .ShowButtons = WithButtons})
+            AttachmentList.Add(New AttachmentModel With {.FileName = i.Tag, .Type = i.SubItems(1).Text, .Caption = i.SubItems(2).Text, .Buttons = AttachmentButtons, .ShowButtons = WithButtons})
 
         Next
 
