@@ -1,5 +1,5 @@
 ''' <summary>
-''' Runs a timer that calls Core.AccountValidator.C on each tick and re-rolls its own interval from
+''' Runs a timer that calls Core.AccountValidator.RefreshDashboard on each tick and re-rolls its own interval from
 ''' the two delay spinners. StartButton enables the timer and StopButton disables it, and the first
 ''' tick comes after the designer's 1000 ms.
 ''' </summary>

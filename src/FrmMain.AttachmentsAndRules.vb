@@ -159,7 +159,7 @@ Partial Public Class FrmMain
                 Dim FilesSizeInMb = GetFileSize(FilePath)
                 ' OrElse short-circuits, so the size warning only appears when GetFileSize returns
                 ' more than 1. Any answer other than No keeps the file.
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizeGreaterThan1MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
                     Dim Lstitem As New ListViewItem
                     ' The full path goes in Tag, and HasDuplicateItem and LaunchSelectedItemFile
                     ' both rely on it. The visible text is only the part after the last backslash.
@@ -233,7 +233,7 @@ Partial Public Class FrmMain
         If FilesDialog.ShowDialog = DialogResult.OK Then
             For Each FilePath In FilesDialog.FileNames
                 Dim FilesSizeInMb = GetFileSize(FilePath)
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizeGreaterThan1MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
                     Lstitem.Tag = FilePath
@@ -274,7 +274,7 @@ Partial Public Class FrmMain
         If FilesDialog.ShowDialog = DialogResult.OK Then
             For Each FilePath In FilesDialog.FileNames
                 Dim FilesSizeInMb = GetFileSize(FilePath)
-                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizegreaterthan16MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
+                If Not FilesSizeInMb > 1 OrElse MsgBox(Localization.TranslateText(ReplaceVariableAttributes.FileSizeGreaterThan1MB), MsgBoxStyle.Critical + MsgBoxStyle.YesNo, Application.ProductName) <> vbNo Then
 
                     Dim Lstitem As New ListViewItem
                     Lstitem.Tag = FilePath
